@@ -469,7 +469,7 @@ Public Class Form1
     '——————数据库连接————————
     Public Function DB_CnStr() As String
         Dim DBF As String
-        DBF = "./shuju/db.mdb"
+        DBF = "/shuju/db.mdb"
         ' Must point to the same db.mdb that Load checks for under the startup folder.
         DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + Application.StartupPath + DBF + ";Jet OLEDB:Database Password=DB_PASSWORD_PLACEHOLDER"
     End Function

@@ -213,7 +213,7 @@ Public Class Form10
 
     Function DB_CnStr() As String
         ' The Jet 4.0 OLE DB provider is 32-bit only, so the process must run as 32-bit.
-        DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./shuju/db.mdb" & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb" & ";Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
 
     Sub NeiDingShowJX()

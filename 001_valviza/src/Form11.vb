@@ -2,7 +2,7 @@
 ''' Borderless, always-on-top "contact us" window. It is dragged by its background, and its minimize
 ''' and close panels swap images on hover.
 ''' </summary>
-Public Class Form11
+Partial Public Class Form11
 
     Private oOriginalRegion As Region = Nothing
     Private bFormDragging As Boolean = False

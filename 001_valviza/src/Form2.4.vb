@@ -425,7 +425,7 @@ Partial Public Class Form2
     ''' its own connection with this string.
     ''' </summary>
     Public Function DB_CnStr() As String
-        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
     Private Sub ListBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         SetJX()

@@ -117,7 +117,7 @@ Partial Public Class Form3
     Function DB_CnStr() As String
         ' The Jet 4.0 provider is 32-bit only, so the process must run as 32-bit to open the
         ' database.
-        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
     Sub BuJiangShowJX()
         Dim cn As New OleDb.OleDbConnection

@@ -61,7 +61,7 @@ Public Class Form9
 
     Public Function DB_CnStr() As String
 
-        DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "./shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
+        DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
 
     Private Sub Form9_Load(sender As Object, e As EventArgs) Handles MyBase.Load
