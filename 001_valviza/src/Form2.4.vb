@@ -35,6 +35,20 @@ Partial Public Class Form2
         DBconn.Close()
         DBconn = Nothing
     End Sub
+    Public Sub QingChuJiang()
+        Dim DBconn As New OleDbConnection()
+        DBconn.ConnectionString = DB_CnStr()
+        DBconn.Open()
+        Dim myCmd As OleDbCommand = New OleDbCommand("update qnbase set [q91]=?,[q92]=? where [q0]=1", DBconn)
+        myCmd.Parameters.AddWithValue("?", "-1")
+        myCmd.Parameters.AddWithValue("?", "0")
+        myCmd.ExecuteNonQuery()
+        myCmd = New OleDbCommand("update mingdan set [q5]=? where q5=1", DBconn)
+        myCmd.Parameters.AddWithValue("?", 0)
+        myCmd.ExecuteNonQuery()
+        DBconn.Close()
+        DBconn = Nothing
+    End Sub
     ''' <summary>
     ''' Fills ListBox1 with tier names in stored order and records each tier's id in JiangXiangArr
     ''' at the same index.

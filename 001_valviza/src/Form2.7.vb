@@ -20,7 +20,7 @@ Partial Public Class Form2
             If Mid(Replace(OpenFileDialog1.FileName, Application.StartupPath, ""), 2, 6) = "images" Then
                 ' Dropping the first character turns \images\a.png into images\a.png, so the
                 ' stored path is relative to the startup folder.
-                picAddr2 = Right(Replace(OpenFileDialog1.FileName, Application.StartupPath, ""), Len(Replace(OpenFileDialog1.FileName, Application.StartupPath, "")) - 1)
+                picAddr2 = Strings.Right(Replace(OpenFileDialog1.FileName, Application.StartupPath, ""), Len(Replace(OpenFileDialog1.FileName, Application.StartupPath, "")) - 1)
             Else
                 picAddr = Application.StartupPath & "/images/"
                 ' A picture from outside images is passed through GetMinPic1 and saved into the

@@ -6,6 +6,9 @@ Partial Public Class Form2
 
     Private oOriginalRegion As Region = Nothing
     Dim bFormDragging As Boolean = False
+    Dim oPointClicked As Point
+    Dim JXEdit As Boolean
+    Dim MingDanUrl, Music4Str, Music8Str, Music17Str, Music104Str, Music108Str As String
 
     Public Sub New()
         InitializeComponent()

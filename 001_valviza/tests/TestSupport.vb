@@ -4,7 +4,7 @@ Imports System.Runtime.ExceptionServices
 Imports System.Threading
 Imports Mono.Data.Sqlite
 
-<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: Xunit.v3.Parallelization(Mode:=Xunit.Sdk.ParallelMode.None)>
 
 ''' <summary>
 ''' Runs the program's forms on one UI thread (My.Forms default instances belong to a thread),
