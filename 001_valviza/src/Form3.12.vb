@@ -67,7 +67,7 @@ Partial Public Class Form3
 
     End Sub
 
-    Private Sub Form3_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form3_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         ' Nothing is repositioned until isFirstPostBack is set.
         If isFirstPostBack Then
             Panel1.Width = Me.Width
@@ -96,7 +96,7 @@ Partial Public Class Form3
     Dim PrintFont As System.Drawing.Font
     Dim PrintColor As System.Drawing.Color
 
-    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
+    Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
 
             Dim str As String

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Form3_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' This stays False until the end of Load, so every early exit leaves it False.
         isFirstPostBack = False
         Me.KeyPreview = True

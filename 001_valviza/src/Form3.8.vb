@@ -52,7 +52,7 @@ Partial Public Class Form3
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub Form3_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Form3_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Right Then
             MRight.Visible = True
             MRight.Text = "上距：" & e.Y & "左距：" & e.X

@@ -39,7 +39,7 @@ Partial Public Class Form3
     ''' Six keys start a draw no matter what state the form is in. Escape and the F keys below act
     ''' only while ChouJiangKaiGuan is True, and they are checked after ChouJiang has run.
     ''' </summary>
-    Private Sub Form3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Form3_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
         '抽奖快捷键
         If e.KeyCode = Keys.Next Then
             '开始抽奖
