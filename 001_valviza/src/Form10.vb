@@ -91,7 +91,7 @@ Public Class Form10
         Dim FolderName As String
         ' Breadth-first walk. Folders grows while it is read, and the upper bound is checked again
         ' on every pass, so subfolders at every depth are visited once.
-        Folders(0) = "/shuju/tu/"
+        Folders(0) = Application.StartupPath & "/shuju/tu/"
         Do
             For Each FolderName In System.IO.Directory.GetDirectories(Folders(iii))
                 ReDim Preserve Folders(IAL)
