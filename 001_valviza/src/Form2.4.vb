@@ -441,7 +441,7 @@ Partial Public Class Form2
     Public Function DB_CnStr() As String
         Return "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
-    Private Sub ListBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ListBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListBox1.Click
         SetJX()
     End Sub
     Private Sub TJ12_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TJ12.LostFocus
@@ -489,7 +489,7 @@ Partial Public Class Form2
             DBconn = Nothing
         End If
     End Sub
-    Private Sub TJ1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TJ1.KeyUp
+    Private Sub TJ1_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TJ1.KeyUp, TJ0.KeyUp, TJ25.KeyUp
         If e.KeyCode = Keys.F10 Then
             Form10.Show()
 

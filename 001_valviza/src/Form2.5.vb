@@ -28,7 +28,7 @@ Partial Public Class Form2
     '需要改变的尺寸，宽度和高度，必须一致
     Private Const Int_SmallSize1 As Integer = 500
 
-    Private Sub B21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B21.Click
         Try
             FontDialog1.Font = CType(B21.Font, System.Drawing.Font)
             FontDialog1.Color = CType(B21.ForeColor, System.Drawing.Color)
@@ -82,7 +82,7 @@ Partial Public Class Form2
         End Try
     End Sub
 
-    Private Sub T23_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T23_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T23.TextChanged
         ' Writes happen only while isFirstPostBack is True, so values put into the controls while
         ' it is False aren't saved back.
         If isFirstPostBack = True Then
@@ -113,7 +113,7 @@ Partial Public Class Form2
             DataRs = Nothing
         End If
     End Sub
-    Private Sub T24_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T24_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T24.TextChanged
         If isFirstPostBack = True Then
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -137,7 +137,7 @@ Partial Public Class Form2
             DataRs = Nothing
         End If
     End Sub
-    Private Sub T25_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T25_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T25.TextChanged
         If isFirstPostBack = True Then
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -153,7 +153,7 @@ Partial Public Class Form2
         End If
     End Sub
 
-    Private Sub B26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B26.Click
         Try
             FontDialog1.Font = CType(B26.Font, System.Drawing.Font)
             FontDialog1.Color = CType(B26.ForeColor, System.Drawing.Color)
@@ -200,7 +200,7 @@ Partial Public Class Form2
         End Try
     End Sub
 
-    Private Sub T28_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T28_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T28.TextChanged
         If isFirstPostBack = True Then
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -224,7 +224,7 @@ Partial Public Class Form2
             DataRs = Nothing
         End If
     End Sub
-    Private Sub T29_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T29_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T29.TextChanged
         If isFirstPostBack = True Then
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -316,7 +316,7 @@ Partial Public Class Form2
         Return MaxPic '不是需要处理的就原样返回
     End Function
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "All Image Files|*.bmp;*.gif;*.jpeg;*.jpg;*.png"
@@ -360,7 +360,7 @@ Partial Public Class Form2
         End Try
     End Sub
 
-    Private Sub T2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub T2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T2.SelectedIndexChanged
         If isFirstPostBack = True Then
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -428,7 +428,7 @@ Partial Public Class Form2
         End If
     End Sub
 
-    Private Sub B4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B4.Click
         Try
             OpenFileDialog1.FileName = ""
             OpenFileDialog1.Filter = "Wav　文件(*.wav)|*.wav"
