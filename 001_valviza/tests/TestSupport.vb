@@ -11,6 +11,14 @@ Imports Mono.Data.Sqlite
 ''' against a fresh copy of the shipped database at StartupPath/shuju/db.mdb.
 ''' </summary>
 Public Module TestSupport
+    ' The runner queues a shutdown watchdog as it returns; if Mono begins to exit while that
+    ' work item creates its first timer, the runtime aborts. A short pause lets it start first.
+    Public Function Main(ByVal args() As String) As Integer
+        Dim code As Integer = Xunit.Runner.InProc.SystemConsole.ConsoleRunner.Run(args).GetAwaiter().GetResult()
+        Thread.Sleep(500)
+        Return code
+    End Function
+
     Private ui As Thread
     Private uiControl As Control
     Private ReadOnly ready As New ManualResetEvent(False)
