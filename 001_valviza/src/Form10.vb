@@ -279,12 +279,11 @@ Public Class Form10
 
         End Try
         Try
-            Dim i As Integer
-            ' The count is read once before the loop. Each pass removes the first selected item,
-            ' so the loop empties the selection.
-            For i = 0 To ListBox2.SelectedItems.Count - 1 '按选中数进行循环遍历
-                RemoveSys(ListBox2.SelectedItem)
-                ListBox2.Items.Remove(ListBox2.SelectedItem)
+            Dim i As Object
+            ' The loop walks a copy of the selection, because a removal may clear it.
+            For Each i In New ArrayList(ListBox2.SelectedItems) '按选中数进行循环遍历
+                RemoveSys(i)
+                ListBox2.Items.Remove(i)
             Next
         Catch ex As Exception
 
@@ -398,10 +397,10 @@ Public Class Form10
 
     Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles Button2.Click
         Try
-            Dim i As Integer
-            For i = 0 To ListBox2.SelectedItems.Count - 1 '按选中数进行循环遍历
-                RemoveSys(ListBox2.SelectedItem)
-                ListBox2.Items.Remove(ListBox2.SelectedItem)
+            Dim i As Object
+            For Each i In New ArrayList(ListBox2.SelectedItems) '按选中数进行循环遍历
+                RemoveSys(i)
+                ListBox2.Items.Remove(i)
             Next
         Catch ex As Exception
 

@@ -58,6 +58,30 @@ Public Class Form10Tests
     End Sub
 
     <Fact>
+    Public Sub DeleteRemovesEverySelectedNameAndDeleteAllTheRest()
+        OnUi(Sub()
+                 Arrange()
+                 Exec("insert into mingdan (q1, q3, q4, q5) values ('丙', '', '', 0)")
+                 Dim f As valviza.Form10 = Open()
+                 For Each name As String In {"甲", "乙", "丙"}
+                     f.ListBox1.SelectedItems.Clear()
+                     f.ListBox1.SelectedItem = name
+                     CallPrivate(f, "Button1_Click", f.Button1, EventArgs.Empty)
+                 Next
+                 f.ListBox2.SelectedItems.Clear()
+                 f.ListBox2.SelectedItems.Add("甲")
+                 f.ListBox2.SelectedItems.Add("丙")
+                 CallPrivate(f, "Button2_Click", f.Button2, EventArgs.Empty)
+                 Assert.Equal("乙", Listed(f))
+                 Assert.Equal("", Scalar("select group_concat(q3, '') from mingdan where q1 in ('甲', '丙')"))
+                 CallPrivate(f, "Button3_Click", f.Button3, EventArgs.Empty)
+                 Assert.Equal("", Listed(f))
+                 Assert.Equal("", Scalar("select group_concat(q3, '') from mingdan"))
+                 CloseAll()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub RefusesANameAlreadyOnAList()
         OnUi(Sub()
                  Arrange()
