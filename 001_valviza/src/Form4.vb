@@ -5,6 +5,11 @@ Public Class Form4
         DB_CnStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "/shuju/db.mdb;Jet OLEDB:Database Password=YOUR_DB_PASSWORD"
     End Function
 
+    ' Form1 shows this window again for every login, so each Show puts the cursor in the box.
+    Private Sub Form4_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then Me.ActiveControl = TextBox1
+    End Sub
+
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim cn As New OleDbConnection
         cn.ConnectionString = DB_CnStr()

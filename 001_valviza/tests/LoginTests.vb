@@ -22,6 +22,10 @@ Public Class LoginTests
                  LogIn("1")
                  Assert.True(IsOpen(GetType(valviza.Form2)))
                  Assert.False(MyProject.Forms.Form4.Visible)
+                 ' The next login starts with the cursor in the password box again.
+                 MyProject.Forms.Form4.ActiveControl = MyProject.Forms.Form4.Button1
+                 CallPrivate(f, "Pd_Click", f.Pd, EventArgs.Empty)
+                 Assert.Same(MyProject.Forms.Form4.TextBox1, MyProject.Forms.Form4.ActiveControl)
                  CloseAll()
              End Sub)
     End Sub
