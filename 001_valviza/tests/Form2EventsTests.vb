@@ -31,6 +31,31 @@ Public Class Form2EventsTests
     End Sub
 
     <Fact>
+    Public Sub SavesTheTitleFullScreenAndThePrizesWinnerCount()
+        OnUi(Sub()
+                 FreshDb()
+                 Exec(TwoPrizes)
+                 Dim f As valviza.Form2 = MyProject.Forms.Form2
+                 f.Show()
+                 f.T20.Text = "Title B"
+                 f.T13.Checked = False
+                 Assert.True(f.T42.Enabled)
+                 f.TJ18.Value = 4
+                 Assert.Equal("Title B", Scalar("select q20 from qnbase where q0=1"))
+                 Assert.Equal("1", Scalar("select q13 from qnbase where q0=1"))
+                 Assert.Equal("4", Prize("一等奖", "q18"))
+                 Assert.Equal("1", Prize("二等奖", "q18"))
+                 CloseAll()
+                 f = MyProject.Forms.Form2
+                 f.Show()
+                 Assert.Equal("Title B", f.T20.Text)
+                 Assert.False(f.T13.Checked)
+                 Assert.Equal(4D, f.TJ18.Value)
+                 CloseAll()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EditsOnlyThePrizeChosenInTheList()
         OnUi(Sub()
                  FreshDb()
