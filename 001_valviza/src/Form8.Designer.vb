@@ -20,68 +20,94 @@ Partial Class Form8
     '注意: 以下过程是 Windows 窗体设计器所必需的
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.ListView1 = New System.Windows.Forms.ListView
-        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
-        Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
-        Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.components = New System.ComponentModel.Container()
+        Me.L45 = New System.Windows.Forms.Label()
+        Me.L50 = New System.Windows.Forms.Label()
+        Me.L67 = New System.Windows.Forms.Label()
+        Me.L9 = New System.Windows.Forms.Label()
+        Me.L63 = New System.Windows.Forms.Label()
+        Me.PShuJu = New System.Windows.Forms.Panel()
+        Me.PLogo = New System.Windows.Forms.Panel()
+        Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.SuspendLayout()
         '
-        'ListView1
+        'L45 (main title)
         '
-        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3})
-        Me.ListView1.FullRowSelect = True
-        Me.ListView1.GridLines = True
-        Me.ListView1.Location = New System.Drawing.Point(12, 12)
-        Me.ListView1.Name = "ListView1"
-        Me.ListView1.Size = New System.Drawing.Size(576, 390)
-        Me.ListView1.TabIndex = 0
-        Me.ListView1.UseCompatibleStateImageBehavior = False
-        Me.ListView1.View = System.Windows.Forms.View.Details
+        Me.L45.AutoSize = True
+        Me.L45.BackColor = System.Drawing.Color.Transparent
+        Me.L45.Name = "L45"
+        Me.L45.Visible = False
         '
-        'ColumnHeader1
+        'L50 (subtitle)
         '
-        Me.ColumnHeader1.Text = "号项"
-        Me.ColumnHeader1.Width = 150
+        Me.L50.AutoSize = True
+        Me.L50.BackColor = System.Drawing.Color.Transparent
+        Me.L50.Name = "L50"
+        Me.L50.Visible = False
         '
-        'ColumnHeader2
+        'L67 (content one)
         '
-        Me.ColumnHeader2.Text = "中号"
-        Me.ColumnHeader2.Width = 250
+        Me.L67.AutoSize = True
+        Me.L67.BackColor = System.Drawing.Color.Transparent
+        Me.L67.Name = "L67"
+        Me.L67.Visible = False
         '
-        'ColumnHeader3
+        'L9 (content two)
         '
-        Me.ColumnHeader3.Text = "时间"
-        Me.ColumnHeader3.Width = 150
+        Me.L9.AutoSize = True
+        Me.L9.BackColor = System.Drawing.Color.Transparent
+        Me.L9.Name = "L9"
+        Me.L9.Visible = False
         '
-        'Button1
+        'L63 (date)
         '
-        Me.Button1.Location = New System.Drawing.Point(513, 412)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(75, 23)
-        Me.Button1.TabIndex = 1
-        Me.Button1.Text = "关闭"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.L63.AutoSize = True
+        Me.L63.BackColor = System.Drawing.Color.Transparent
+        Me.L63.Name = "L63"
+        Me.L63.Visible = False
+        '
+        'PShuJu (摇号结果内容区)
+        '
+        Me.PShuJu.BackColor = System.Drawing.Color.Transparent
+        Me.PShuJu.Name = "PShuJu"
+        '
+        'PLogo
+        '
+        Me.PLogo.BackColor = System.Drawing.Color.Transparent
+        Me.PLogo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
+        Me.PLogo.Name = "PLogo"
+        Me.PLogo.Visible = False
         '
         'Form8
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 12.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(600, 445)
-        Me.Controls.Add(Me.Button1)
-        Me.Controls.Add(Me.ListView1)
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(800, 600)
+        Me.Controls.Add(Me.PLogo)
+        Me.Controls.Add(Me.PShuJu)
+        Me.Controls.Add(Me.L63)
+        Me.Controls.Add(Me.L9)
+        Me.Controls.Add(Me.L67)
+        Me.Controls.Add(Me.L50)
+        Me.Controls.Add(Me.L45)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
         Me.MaximizeBox = False
         Me.Name = "Form8"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "摇号结果"
         Me.TopMost = True
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
-    Friend WithEvents ListView1 As System.Windows.Forms.ListView
-    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents L45 As System.Windows.Forms.Label
+    Friend WithEvents L50 As System.Windows.Forms.Label
+    Friend WithEvents L67 As System.Windows.Forms.Label
+    Friend WithEvents L9 As System.Windows.Forms.Label
+    Friend WithEvents L63 As System.Windows.Forms.Label
+    Friend WithEvents PShuJu As System.Windows.Forms.Panel
+    Friend WithEvents PLogo As System.Windows.Forms.Panel
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
 End Class

@@ -44,7 +44,7 @@ Public Class LoginTests
                  Assert.Equal("图片摇号", f.LWenOrImgStr.Text)
                  Assert.Equal("0", f.LYiChouWanJiang.Text)
                  Assert.True(MyProject.Forms.Form8.Visible)
-                 Assert.Equal("张三", MyProject.Forms.Form8.ListView1.Items(0).SubItems(1).Text)
+                 Assert.Equal("一等奖" & vbCrLf & "张三", MyProject.Forms.Form8.PShuJu.Controls(0).Text)
                  CloseAll()
              End Sub)
     End Sub
