@@ -43,4 +43,32 @@ Public Class Form1Tests
                  CloseAll()
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub HelpLinkHandsItsAddressToTheDesktopOpener()
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "valviza-opener")
+        Directory.CreateDirectory(dir)
+        Dim opened As String = Path.Combine(dir, "opened.txt")
+        File.Delete(opened)
+        File.WriteAllText(Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" > '" & opened & "'" & vbLf)
+        Shell("chmod +x " & Path.Combine(dir, "xdg-open"), AppWinStyle.Hide, True)
+        Dim oldPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & oldPath)
+        Try
+            OnUi(Sub()
+                     FreshDb()
+                     Dim f As valviza.Form1 = MyProject.Forms.Form1
+                     f.Show()
+                     CallPrivate(f, "Label9_Click", f.Label9, EventArgs.Empty)
+                     CloseAll()
+                 End Sub)
+            For i As Integer = 1 To 100
+                If File.Exists(opened) AndAlso File.ReadAllText(opened) <> "" Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
+            Assert.Equal("http://www.lottery-soft.example/help.htm", File.ReadAllText(opened).Trim())
+        Finally
+            Environment.SetEnvironmentVariable("PATH", oldPath)
+        End Try
+    End Sub
 End Class
