@@ -76,19 +76,26 @@ Public Class Form2EventsTests
     End Sub
 
     <Fact>
-    Public Sub LeavingAPrizeFieldCopiesItToEveryPrizeOnlyWhenCtbIsChecked()
+    Public Sub PrizePositionsSaveAWholeNumberAndLeavingCopiesThemOnlyWhenCtbIsChecked()
         OnUi(Sub()
                  FreshDb()
                  Exec(TwoPrizes)
                  Dim f As valviza.Form2 = MyProject.Forms.Form2
                  f.Show()
                  f.TJ16.Text = "55"
+                 f.TJ28.Text = "r"
                  CallPrivate(f.TJ16, "OnLostFocus", EventArgs.Empty)
                  Assert.Equal("55", Prize("一等奖", "q16"))
+                 Assert.Equal("r", Prize("一等奖", "q28"))
                  Assert.Equal("", Prize("二等奖", "q16"))
                  f.CTB.Checked = True
                  CallPrivate(f.TJ16, "OnLostFocus", EventArgs.Empty)
                  Assert.Equal("55", Prize("二等奖", "q16"))
+                 f.TJ16.Text = "abc"
+                 Assert.Equal("", f.TJ16.Text)
+                 CallPrivate(f.TJ16, "OnLostFocus", EventArgs.Empty)
+                 Assert.Equal("", Prize("一等奖", "q16"))
+                 Assert.Equal("", Prize("二等奖", "q16"))
                  CloseAll()
              End Sub)
     End Sub
