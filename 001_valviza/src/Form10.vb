@@ -340,7 +340,7 @@ Public Class Form10
             dbCommand = New OleDbCommand("select * from mingdan where (q3<>'' or q4<>'') and (q5=0 or q5=1)", dbConnection)
             Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
             While dbReader.Read()
-                If SVal = dbReader.Item("Q1").ToString Then
+                If Replace(SVal, "''", "'") = dbReader.Item("Q1").ToString Then
                     MsgBox("[" + SVal + "]该信息已经存在内定或黑名单中，不能够重复添加，否则会引起重复中号")
                     dbReader.Close()
                     dbConnection.Close()

@@ -49,6 +49,7 @@ Partial Public Class Form11
             imageB = System.Drawing.Image.FromFile(Application.StartupPath + "/images/sys/zuixiao_bg.png")
             imageA = New Bitmap(imageB)
             imageB.Dispose()
+            If Me.ZuiXiaoHua.BackgroundImage IsNot Nothing Then Me.ZuiXiaoHua.BackgroundImage.Dispose()
             Me.ZuiXiaoHua.BackgroundImage = imageA
         Catch ee As Exception
 
@@ -63,6 +64,7 @@ Partial Public Class Form11
             imageB = System.Drawing.Image.FromFile(Application.StartupPath + "/images/sys/zuixiao.png")
             imageA = New Bitmap(imageB)
             imageB.Dispose()
+            If Me.ZuiXiaoHua.BackgroundImage IsNot Nothing Then Me.ZuiXiaoHua.BackgroundImage.Dispose()
             Me.ZuiXiaoHua.BackgroundImage = imageA
         Catch ee As Exception
 

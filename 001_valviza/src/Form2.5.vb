@@ -91,11 +91,11 @@ Partial Public Class Form2
             DataRs.Open()
             Dim logoTmp As String
             logoTmp = T23.Text
-            ' Non-numeric text becomes empty. Numeric text is rounded to a whole number: "007"
-            ' gives "7" and "3.6" gives "4". Text outside the Integer range makes CInt throw.
+            ' Non-numeric text, or text outside the Integer range, becomes empty. Numeric text
+            ' is rounded to a whole number: "007" gives "7" and "3.6" gives "4".
             If IsDBNull(logoTmp) = True Then
                 logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False Then
+            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
                 logoTmp = ""
             Else
                 logoTmp = CStr(CInt(logoTmp))
@@ -122,7 +122,7 @@ Partial Public Class Form2
             logoTmp = T24.Text
             If IsDBNull(logoTmp) = True Then
                 logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False Then
+            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
                 logoTmp = ""
             Else
                 logoTmp = CStr(CInt(logoTmp))
@@ -209,7 +209,7 @@ Partial Public Class Form2
             logoTmp = T28.Text
             If IsDBNull(logoTmp) = True Then
                 logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False Then
+            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
                 logoTmp = ""
             Else
                 logoTmp = CStr(CInt(logoTmp))
@@ -233,7 +233,7 @@ Partial Public Class Form2
             logoTmp = T29.Text
             If IsDBNull(logoTmp) = True Then
                 logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False Then
+            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
                 logoTmp = ""
             Else
                 logoTmp = CStr(CInt(logoTmp))

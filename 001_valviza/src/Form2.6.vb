@@ -16,13 +16,12 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                ' Text that is not numeric, including empty text, is saved as empty text.
-                If IsNumeric(str) = False Then
+                ' Text that is not numeric, including empty text, or beyond the Integer range is
+                ' saved as empty text.
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
-                    ' CInt rounds halves to even, so "2.5" is stored as 2 and "3.5" as 4. Text
-                    ' beyond the Integer range makes CInt throw before the update, leaving the row
-                    ' unchanged.
+                    ' CInt rounds halves to even, so "2.5" is stored as 2 and "3.5" as 4.
                     str = CInt(str)
                 End If
             End If
@@ -54,7 +53,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -84,7 +83,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -441,7 +440,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -471,7 +470,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -501,7 +500,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -531,7 +530,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -618,7 +617,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -648,7 +647,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -678,7 +677,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)
@@ -708,7 +707,7 @@ Partial Public Class Form2
             If IsDBNull(str) Then
                 str = ""
             Else
-                If IsNumeric(str) = False Then
+                If IsNumeric(str) = False OrElse Math.Abs(CDbl(str)) > Integer.MaxValue Then
                     str = ""
                 Else
                     str = CInt(str)

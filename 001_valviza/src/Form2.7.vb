@@ -70,7 +70,7 @@ Partial Public Class Form2
                 p = ""
             Else
                 ' Non-numeric text is stored as an empty string rather than rejected.
-                If IsNumeric(p) = False Then
+                If IsNumeric(p) = False OrElse Math.Abs(CDbl(p)) > Integer.MaxValue Then
                     p = ""
                 Else
                     ' CInt rounds to the nearest integer and sends halves to the even neighbour,
@@ -106,7 +106,7 @@ Partial Public Class Form2
             If IsDBNull(p) = True Then
                 p = ""
             Else
-                If IsNumeric(p) = False Then
+                If IsNumeric(p) = False OrElse Math.Abs(CDbl(p)) > Integer.MaxValue Then
                     p = ""
                 Else
                     p = CInt(p)
@@ -135,7 +135,7 @@ Partial Public Class Form2
             If IsDBNull(p) = True Then
                 p = ""
             Else
-                If IsNumeric(p) = False Then
+                If IsNumeric(p) = False OrElse Math.Abs(CDbl(p)) > Integer.MaxValue Then
                     p = ""
                 Else
                     p = CInt(p)
@@ -164,7 +164,7 @@ Partial Public Class Form2
             If IsDBNull(p) = True Then
                 p = ""
             Else
-                If IsNumeric(p) = False Then
+                If IsNumeric(p) = False OrElse Math.Abs(CDbl(p)) > Integer.MaxValue Then
                     p = ""
                 Else
                     p = CInt(p)

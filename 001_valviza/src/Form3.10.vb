@@ -13,7 +13,7 @@ Partial Public Class Form3
             i = 0 : n = 0
             ' Clearing first means each call replaces the whole previous screen, including the
             ' measuring label.
-            Me.Panel1.Controls.Clear()
+            QingKongMianBan(Me.Panel1)
             If WenOrImg = True Then
                 Dim JX_1 As New System.Windows.Forms.Label
                 ' Hidden auto-sized label holding the longest name plus two spaces. Its width and
@@ -213,7 +213,7 @@ Partial Public Class Form3
         Else '无序号
             Dim i, m, n As Integer
             i = 0 : n = 0
-            Me.Panel1.Controls.Clear()
+            QingKongMianBan(Me.Panel1)
             If WenOrImg = True Then
                 Dim JX_1 As New System.Windows.Forms.Label
                 JX_1.Name = "JXa" : JX_1.ForeColor = JXTxtColor : JX_1.Font = JXTxtFont : JX_1.Text = Me.MaxLenJiangStr & Space(2) : JX_1.AutoSize = True : JX_1.Visible = False

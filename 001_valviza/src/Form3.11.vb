@@ -16,7 +16,7 @@ Partial Public Class Form3
             Dim JXTxtLoopI As Integer = 0
             Dim JXTxtIndex As Integer
             Dim JXTxtLoopJ As Integer = 0
-            Panel1.Controls.Clear()
+            QingKongMianBan(Panel1)
             If WenOrImg = True Then
                 ' This label is hidden and serves as a template. Its autosized size for the
                 ' longest prize string plus two spaces sets every text cell's width and height, so
@@ -249,7 +249,7 @@ Partial Public Class Form3
             Dim JXTxtLoopJ As Integer = 0
             ' Without sequence numbers the text cells carry only the name label, and the margin is
             ' centred on cell width alone.
-            Panel1.Controls.Clear()
+            QingKongMianBan(Panel1)
             If WenOrImg = True Then
                 YuanMian1 = New Label
                 YuanMian1.Name = "JXa"

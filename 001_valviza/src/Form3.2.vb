@@ -99,7 +99,7 @@ Partial Public Class Form3
                         ' shown are overridden.
                         Me.StartPosition = FormStartPosition.Manual '指定窗体的位置由Location属性和Top、Left的属性决定，这样可以让Procedure的MDI窗体在指定位置显示。 
                         Me.Left = Screen.AllScreens(iScreen).Bounds.Left + (Screen.AllScreens(iScreen).Bounds.Width - Me.Width) / 2
-                        Me.Top = (Screen.AllScreens(iScreen).Bounds.Height - Me.Height) / 2
+                        Me.Top = Screen.AllScreens(iScreen).Bounds.Top + (Screen.AllScreens(iScreen).Bounds.Height - Me.Height) / 2
                         Me.WindowState = System.Windows.Forms.FormWindowState.Normal '正常模式，注意：不能最大化，不然窗体覆盖全屏幕，输入或点击不像一个普通窗体（标题栏）。 
                     End If
                 End If
@@ -126,7 +126,7 @@ Partial Public Class Form3
                 Me.MinimizeBox = True
                 Me.MaximizeBox = True
                 Me.ControlBox = True
-                Me.Text = reader("Q20")
+                Me.Text = reader("Q20") & ""
                 If IsDBNull(reader("Q42")) Then
                     Me.Width = "800"
                 ElseIf reader("Q42") = "" Then

@@ -17,6 +17,17 @@ Partial Public Class Form3
 
 
     ''' <summary>
+    ''' Empties a panel whose cells a redraw replaces. Each cell and its picture is disposed, so
+    ''' their window handles and bitmaps are freed.
+    ''' </summary>
+    Sub QingKongMianBan(ByVal MianBan As Control)
+        For Each c As Control In MianBan.Controls.Cast(Of Control).ToArray()
+            If TypeOf c Is PictureBox AndAlso CType(c, PictureBox).Image IsNot Nothing Then CType(c, PictureBox).Image.Dispose()
+            c.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Rebuilds the draw grid of MeiPingXianShi cells in LieShu columns. XuHaoBool picks the layout
     ''' with running numbers, and WenOrImg picks names (True) or photos (False). All four layouts
     ''' use the same row and column stepping.
@@ -30,7 +41,7 @@ Partial Public Class Form3
             xx = 0
             yy = 0
             ' Clearing first stops cells from earlier rounds piling up under the new grid.
-            Panel1.Controls.Clear()
+            QingKongMianBan(Panel1)
 
             If WenOrImg Then
 
@@ -319,7 +330,7 @@ Partial Public Class Form3
             ' This layout has no number column, so each column step is just gap + cell width.
             xxx = 0
             yyy = 0
-            Panel1.Controls.Clear()
+            QingKongMianBan(Panel1)
 
             If WenOrImg Then
 

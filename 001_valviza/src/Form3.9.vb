@@ -311,7 +311,8 @@ Partial Public Class Form3
             ' The timer stops with the panel so the marquee does not keep scrolling while hidden.
             Timer2.Enabled = False
         Else
-            Me.Controls(IdStr).Visible = False
+            ' The search takes in child controls too, such as LPaoMaDeng inside Panel2.
+            Me.Controls.Find(IdStr, True)(0).Visible = False
         End If
 
         If IdStr = "L20" Then
@@ -416,10 +417,10 @@ Partial Public Class Form3
             End If
 
             If IsDBNull(JiangXiangImgWidthArr(YiChouWanJiangId)) Then
-                JiangXiangImgWidthArr(YiChouWanJiangId) = 220
+                JiangXiangImgWidthArr(YiChouWanJiangId) = "220"
             Else
                 If JiangXiangImgWidthArr(YiChouWanJiangId) = "" Then
-                    JiangXiangImgWidthArr(YiChouWanJiangId) = 220
+                    JiangXiangImgWidthArr(YiChouWanJiangId) = "220"
                 End If
             End If
             ' Auto layout always puts the grid top at 320.
@@ -429,9 +430,9 @@ Partial Public Class Form3
             If WenOrImg = True Then
                 ' If the row overflows the panel, the column count shrinks with a gap of 20. A
                 ' panel of 1000 and a cell of 300 give 1000 \ 320 = 3. A cell wider than the panel
-                ' gives 0.
+                ' still gets one column.
                 If LieShuArr(YiChouWanJiangId) * (Txtbox1.Width + JXTxtJianLeft) > Panel1.Width Then
-                    LieShuArr(YiChouWanJiangId) = (Panel1.Width \ (Txtbox1.Width + 20)).ToString()
+                    LieShuArr(YiChouWanJiangId) = (Math.Max(Panel1.Width \ (Txtbox1.Width + 20), 1)).ToString()
                     LieShu = LieShuArr(YiChouWanJiangId)
                     JiangXiangTxtJianLeftArr(YiChouWanJiangId) = "20"
                     JXTxtJianLeft = 20
@@ -442,7 +443,7 @@ Partial Public Class Form3
                 ' In image mode the column count stays and the picture width shrinks instead. A
                 ' panel of 1000 with four columns gives 1000 \ 4 - 20 = 230.
                 If LieShuArr(YiChouWanJiangId) * (JiangXiangImgWidthArr(YiChouWanJiangId) + JXTxtJianLeft) > Panel1.Width Then
-                    JiangXiangImgWidthArr(YiChouWanJiangId) = (Panel1.Width \ LieShuArr(YiChouWanJiangId)) - 20
+                    JiangXiangImgWidthArr(YiChouWanJiangId) = CStr((Panel1.Width \ LieShuArr(YiChouWanJiangId)) - 20)
                     JiangXiangImgWidthArr(YiChouWanJiangId) = JiangXiangImgWidthArr(YiChouWanJiangId).ToString()
                     JiangXiangTxtJianLeftArr(YiChouWanJiangId) = "20"
                     JXTxtJianLeft = 20
@@ -459,7 +460,7 @@ Partial Public Class Form3
                 ' Rows must fit below top 320 with 85 left at the bottom. A height of 900 leaves
                 ' 495, and 3 rows with 40-pixel captions give 495 \ 3 - 40 - 20 = 105.
                 If (MYCOUNT) * (JiangXiangImgHeightArr(YiChouWanJiangId) + Txtbox1.Height + JXTxtJianTop) > Panel1.Height - 320 - 85 Then
-                    JiangXiangImgHeightArr(YiChouWanJiangId) = ((Panel1.Height - 320 - 85) \ MYCOUNT) - Txtbox1.Height - 20
+                    JiangXiangImgHeightArr(YiChouWanJiangId) = CStr(((Panel1.Height - 320 - 85) \ MYCOUNT) - Txtbox1.Height - 20)
 
                     JiangXiangImgHeightArr(YiChouWanJiangId) = JiangXiangImgHeightArr(YiChouWanJiangId).ToString()
                     JiangXiangTxtJianTopArr(YiChouWanJiangId) = "20"

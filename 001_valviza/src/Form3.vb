@@ -74,7 +74,7 @@ Partial Public Class Form3
                     ' A negative DangQianJiangXiang means no prize is selected, so F2 does
                     ' nothing.
                     If DangQianJiangXiang >= 0 Then
-                        Panel1.Controls.Clear()
+                        QingKongMianBan(Panel1)
                         Me.LJXName.Text = JiangXiangNameArr(DangQianJiangXiang)
                         Try
 
@@ -279,7 +279,7 @@ Partial Public Class Form3
 
                 ' F5 empties the texts and picture but leaves LJPName and LJPImg visible.
                 If e.KeyCode = Keys.F5 Then
-                    Panel1.Controls.Clear()
+                    QingKongMianBan(Panel1)
                     Me.LJXName.Text = ""
                     Me.LZhuangTai.Text = ""
                     Me.LJPName.Text = ""

@@ -106,7 +106,7 @@ Public Class Form9
 
                         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
                         Me.Left = Screen.AllScreens(Strnum).Bounds.Left + (Screen.AllScreens(Strnum).Bounds.Width - Me.Width) / 2
-                        Me.Top = (Screen.AllScreens(Strnum).Bounds.Height - Me.Height) / 2
+                        Me.Top = Screen.AllScreens(Strnum).Bounds.Top + (Screen.AllScreens(Strnum).Bounds.Height - Me.Height) / 2
                         Me.WindowState = System.Windows.Forms.FormWindowState.Normal
                     End If
 
@@ -140,7 +140,7 @@ Public Class Form9
                     Me.MaximizeBox = False
                     Me.ControlBox = True
 
-                    Me.Text = Stud("Q20")
+                    Me.Text = Stud("Q20") & ""
 
                     If IsDBNull(Stud("Q42")) Then
                         Me.Width = ("800")

@@ -91,6 +91,12 @@ Public Class Form10Tests
                  Dim boxes As List(Of String) = Answering(DialogResult.OK, Sub() CallPrivate(f, "Button1_Click", f.Button1, EventArgs.Empty))
                  Assert.Single(boxes)
                  Assert.Equal("", Scalar("select q3 from mingdan where q1='乙'"))
+                 f.Close()
+                 Exec("insert into mingdan (q1, q3, q4, q5) values ('O''Neil', '', '~2~', 0)")
+                 f = Open()
+                 f.ListBox1.SelectedItem = "O'Neil"
+                 Assert.Single(Answering(DialogResult.OK, Sub() CallPrivate(f, "Button1_Click", f.Button1, EventArgs.Empty)))
+                 Assert.Equal("", Scalar("select q3 from mingdan where q1='O''Neil'"))
                  CloseAll()
              End Sub)
     End Sub

@@ -21,6 +21,11 @@ Public Class Form2EventsTests
                  f.T61.Text = "abc"
                  Assert.Equal("", f.T61.Text)
                  Assert.Equal("", Scalar("select q61 from qnbase where q0=1"))
+                 ' A number beyond Integer's range is saved as empty text too.
+                 f.T23.Text = "99999999999"
+                 Assert.Equal("", Scalar("select q23 from qnbase where q0=1"))
+                 f.T61.Text = "99999999999"
+                 Assert.Equal("", Scalar("select q61 from qnbase where q0=1"))
                  CloseAll()
                  f = MyProject.Forms.Form2
                  f.Show()

@@ -44,8 +44,10 @@ Public Class Form3DrawTests
                  Assert.Equal(2, Winners("2").Length)
                  Assert.Equal("2", Scalar("select count(*) from mingdan where q5=1"))
                  Assert.Equal("2", Scalar("select q92 from qnbase where q0=1"))
+                 Dim cell As Control = f.Panel1.Controls(0)
                  f.ChouJiang()
                  Assert.True(f.Timer1.Enabled)
+                 Assert.True(cell.IsDisposed)
                  CloseAll()
              End Sub)
     End Sub

@@ -51,7 +51,9 @@ Public Class Form3Tests
     <Fact>
     Public Sub ContextMenuActsOnTheControlItWasOpenedOn()
         OnUi(Sub()
-                 Dim f As valviza.Form3 = Opened("3")
+                 Dim f As valviza.Form3 = Arranged("3")
+                 Exec("insert into mingdan (q1) values (?)", New String("长"c, 200))
+                 f.Show()
                  RightClick(f.Panel1)
                  Assert.Equal({False, False, False, False, True}, {f.ToolStripMenuItemFont.Available, f.ToolStripMenuItemCenter.Available, f.ToolStripMenuItemHide.Available, f.ToolStripMenuItemAuto.Available, f.ToolStripMenuItemMainAuto.Available})
                  f.ContextMenuStrip1.Close()
@@ -64,6 +66,17 @@ Public Class Form3Tests
                  f.ToolStripMenuItemHide.PerformClick()
                  Assert.False(f.L20.Visible)
                  Assert.Equal("1", Scalar("select q146 from qnbase where q0=1"))
+                 RightClick(f.LPaoMaDeng)
+                 f.ToolStripMenuItemHide.PerformClick()
+                 Assert.False(f.LPaoMaDeng.Visible)
+                 ' Auto layout with a name wider than the panel keeps one column, and the
+                 ' rebuilt grid disposes the cells it replaces.
+                 f.ChouJiang()
+                 Dim cell As Control = f.Panel1.Controls("JX_0")
+                 RightClick(cell)
+                 f.ToolStripMenuItemAuto.PerformClick()
+                 Assert.Equal("1", Scalar("select q20 from jiangxiang"))
+                 Assert.True(cell.IsDisposed)
                  CloseAll()
              End Sub)
     End Sub
