@@ -428,7 +428,8 @@ Public Class Form10
             dbCommand = New OleDbCommand(sql1, dbConnection)
             dbCommand.Parameters.AddWithValue("@p1", sqlstr)
             dbCommand.Parameters.AddWithValue("@p2", SVal)
-            dbCommand.ExecuteNonQuery()
+            ' QXFun hands back the name itself when no row carries the tag; nothing is written then.
+            If sqlstr <> SVal Then dbCommand.ExecuteNonQuery()
             dbConnection.Close()
             dbConnection = Nothing
         Catch ex As Exception

@@ -82,6 +82,7 @@ Partial Public Class Form11
             imageB = System.Drawing.Image.FromFile(Application.StartupPath + "/images/sys/guanbi_bg.png")
             imageA = New Bitmap(imageB)
             imageB.Dispose()
+            If Me.GuanBi.BackgroundImage IsNot Nothing Then Me.GuanBi.BackgroundImage.Dispose()
             Me.GuanBi.BackgroundImage = imageA
         Catch ee As Exception
 
@@ -95,6 +96,7 @@ Partial Public Class Form11
             imageB = System.Drawing.Image.FromFile(Application.StartupPath + "/images/sys/guanbi.png")
             imageA = New Bitmap(imageB)
             imageB.Dispose()
+            If Me.GuanBi.BackgroundImage IsNot Nothing Then Me.GuanBi.BackgroundImage.Dispose()
             Me.GuanBi.BackgroundImage = imageA
         Catch ee As Exception
 

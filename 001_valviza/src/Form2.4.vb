@@ -371,6 +371,7 @@ Partial Public Class Form2
                         ' Disposing the loaded image releases the file, which Image.FromFile
                         ' otherwise keeps open. The scaled copy no longer depends on it.
                         oImg.Dispose() ''释放源图片资源
+                        If Button14.Image IsNot Nothing Then Button14.Image.Dispose()
                         Button14.Image = img  ''显示经处理的图片
                     Catch ex As Exception
                     End Try

@@ -26,9 +26,11 @@ Partial Public Class Form2
                 ' A picture from outside images is passed through GetMinPic1 and saved into the
                 ' images folder under its own file name. An existing file with that name there is
                 ' replaced.
-                pic = GetMinPic1(Image.FromFile(OpenFileDialog1.FileName))
+                Dim picFile As Image = Image.FromFile(OpenFileDialog1.FileName)
+                pic = GetMinPic1(picFile)
                 pic.Save(picAddr & System.IO.Path.GetFileName(OpenFileDialog1.FileName))
-                pic = Nothing
+                pic.Dispose()
+                picFile.Dispose()
                 picAddr2 = "images/" & System.IO.Path.GetFileName(OpenFileDialog1.FileName)
             End If
             ' The relative path is stored, not the absolute one, so the setting still resolves

@@ -113,6 +113,7 @@ Partial Public Class Form3
 
 
             e.Graphics.DrawString(PrintStr & vbCrLf, PrintFont, New Pen(PrintColor, 1).Brush, 30, 60 + 90)
+            newFont.Dispose() : newFont1.Dispose() : myPen.Dispose()
 
         Catch ex As Exception
 

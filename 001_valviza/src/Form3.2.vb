@@ -87,8 +87,8 @@ Partial Public Class Form3
                     If Form1.ComboBox1.Text = "主屏幕" Then
                         ' The result of dividing by 2 is rounded into an integer. For example, a
                         ' 1920-wide screen and an 800-wide form give Left 560.
-                        Me.Left = (Screen.AllScreens(0).Bounds.Width - Me.Width) / 2
-                        Me.Top = (Screen.AllScreens(0).Bounds.Height - Me.Height) / 2
+                        Me.Left = (Screen.PrimaryScreen.Bounds.Width - Me.Width) / 2
+                        Me.Top = (Screen.PrimaryScreen.Bounds.Height - Me.Height) / 2
                     Else
                         Dim iScreen As Integer
                         ' Only the second character of the combo text is used as the screen index,

@@ -41,6 +41,7 @@ Partial Public Class Form3
                                         m = System.Drawing.Image.FromFile(Application.StartupPath & BianHuaIMG(CInt(a(1))))
                                         tempImage = New System.Drawing.Bitmap(m)
                                         m.Dispose()
+                                        If pb.Image IsNot Nothing Then pb.Image.Dispose()
                                         pb.Image = tempImage
                                     Catch ex As Exception
                                         ' If error.png also fails, the PictureBox keeps its
@@ -57,6 +58,7 @@ Partial Public Class Form3
                                         m = System.Drawing.Image.FromFile(Application.StartupPath & ZhongIMGArr(CInt(a(1))))
                                         tempImage = New System.Drawing.Bitmap(m)
                                         m.Dispose()
+                                        If pb.Image IsNot Nothing Then pb.Image.Dispose()
                                         pb.Image = tempImage
                                     Catch ex As Exception
                                         Try

@@ -363,7 +363,7 @@ Partial Public Class Form3
         DB_cmd.Parameters.AddWithValue("@Q1", If(sid, ""))
         Dim DB_read As OleDbDataReader = DB_cmd.ExecuteReader()
         ' The panel is cleared first, so pressing F6 again does not stack duplicates.
-        Panel15.Controls.Clear()
+        QingKongMianBan(Panel15)
         While DB_read.Read
             Dim label As New CheckBox
             label.Name = "JXq_" & DB_read.Item("Q0")

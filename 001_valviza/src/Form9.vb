@@ -94,8 +94,8 @@ Public Class Form9
                     If Form1.ComboBox1.Text = "主屏幕" Then
                         ' Integer assignment rounds the Double quotient. Example: (1920 - 800) / 2
                         ' gives 560.
-                        Me.Left = (Screen.AllScreens(0).Bounds.Width - Me.Width) / 2
-                        Me.Top = (Screen.AllScreens(0).Bounds.Height - Me.Height) / 2
+                        Me.Left = (Screen.PrimaryScreen.Bounds.Width - Me.Width) / 2
+                        Me.Top = (Screen.PrimaryScreen.Bounds.Height - Me.Height) / 2
                     Else
                         Dim Strnum As Integer
                         ' The second character of the combo text is taken as the index into
