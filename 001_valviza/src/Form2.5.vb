@@ -335,7 +335,8 @@ Partial Public Class Form2
                     ' The shrunk copy goes into the images folder under the original file name, so
                     ' a file of the same name there is replaced.
                     MinPic.Save(strPath & System.IO.Path.GetFileName(OpenFileDialog1.FileName))
-                    MinPic = Nothing
+                    MinPic.Dispose()
+                    MaxPic.Dispose()
                     mystr = "images/" & System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 End If
                 ' q1 takes the large limit of 2560. Button4 (q58) and Button10 (q14) use the 500
@@ -533,7 +534,8 @@ Partial Public Class Form2
                     Dim MaxPic As Image = Image.FromFile(OpenFileDialog1.FileName)
                     Dim MinPic As Image = GetMinPic1(MaxPic)
                     MinPic.Save(strPath & System.IO.Path.GetFileName(OpenFileDialog1.FileName))
-                    MinPic = Nothing
+                    MinPic.Dispose()
+                    MaxPic.Dispose()
                     mystr = "images/" & System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 End If
                 EditTextSub(mystr, "q58", 1)
@@ -565,7 +567,8 @@ Partial Public Class Form2
                     Dim MaxPic As Image = Image.FromFile(OpenFileDialog1.FileName)
                     Dim MinPic As Image = GetMinPic1(MaxPic)
                     MinPic.Save(strPath & System.IO.Path.GetFileName(OpenFileDialog1.FileName))
-                    MinPic = Nothing
+                    MinPic.Dispose()
+                    MaxPic.Dispose()
                     mystr = "images/" & System.IO.Path.GetFileName(OpenFileDialog1.FileName)
                 End If
                 EditTextSub(mystr, "q14", 1)

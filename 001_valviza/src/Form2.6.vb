@@ -397,9 +397,11 @@ Partial Public Class Form2
                     str12 = Strings.Right(Replace(Me.OpenFileDialog1.FileName, Application.StartupPath, ""), Len(Replace(Me.OpenFileDialog1.FileName, Application.StartupPath, "")) - 1)
                 Else
                     str11 = Application.StartupPath & "/images/"
-                    img12 = GetMinPic1(Image.FromFile(Me.OpenFileDialog1.FileName))
+                    Dim img11 As Image = Image.FromFile(Me.OpenFileDialog1.FileName)
+                    img12 = GetMinPic1(img11)
                     img12.Save(str11 & System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName))
-                    img12 = Nothing
+                    img12.Dispose()
+                    img11.Dispose()
                     ' Stored paths are relative to StartupPath, which the preview below relies on.
                     str12 = "images/" & System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
                 End If
@@ -581,9 +583,11 @@ Partial Public Class Form2
                     str12 = Strings.Right(Replace(Me.OpenFileDialog1.FileName, Application.StartupPath, ""), Len(Replace(Me.OpenFileDialog1.FileName, Application.StartupPath, "")) - 1)
                 Else
                     str11 = Application.StartupPath & "/images/"
-                    img12 = GetMinPic1(Image.FromFile(Me.OpenFileDialog1.FileName))
+                    Dim img11 As Image = Image.FromFile(Me.OpenFileDialog1.FileName)
+                    img12 = GetMinPic1(img11)
                     img12.Save(str11 & System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName))
-                    img12 = Nothing
+                    img12.Dispose()
+                    img11.Dispose()
                     str12 = "images/" & System.IO.Path.GetFileName(Me.OpenFileDialog1.FileName)
                 End If
                 EditTextSub(str12, "q128", 1)

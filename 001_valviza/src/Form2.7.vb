@@ -532,14 +532,18 @@ Partial Public Class Form2
             ' This relative path resolves against the current working directory, unlike the Pb
             ' handlers, which build on Application.StartupPath. A missing file only leaves the old
             ' image in place.
-            ZuiXiaoHua.BackgroundImage = Image.FromFile("images/sys/zuixiao_bg.png")
+            Dim img As Image = Image.FromFile("images/sys/zuixiao_bg.png")
+            If ZuiXiaoHua.BackgroundImage IsNot Nothing Then ZuiXiaoHua.BackgroundImage.Dispose()
+            ZuiXiaoHua.BackgroundImage = img
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub ZuiXiaoHua_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZuiXiaoHua.MouseLeave
         Try
-            ZuiXiaoHua.BackgroundImage = Image.FromFile("images/sys/zuixiao.png")
+            Dim img As Image = Image.FromFile("images/sys/zuixiao.png")
+            If ZuiXiaoHua.BackgroundImage IsNot Nothing Then ZuiXiaoHua.BackgroundImage.Dispose()
+            ZuiXiaoHua.BackgroundImage = img
         Catch ex As Exception
 
         End Try
@@ -555,14 +559,18 @@ Partial Public Class Form2
     End Sub
     Private Sub GuanBi_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GuanBi.MouseHover
         Try
-            GuanBi.BackgroundImage = Image.FromFile("images/sys/guanbi_bg.png")
+            Dim img As Image = Image.FromFile("images/sys/guanbi_bg.png")
+            If GuanBi.BackgroundImage IsNot Nothing Then GuanBi.BackgroundImage.Dispose()
+            GuanBi.BackgroundImage = img
         Catch ex As Exception
 
         End Try
     End Sub
     Private Sub GuanBi_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GuanBi.MouseLeave
         Try
-            GuanBi.BackgroundImage = Image.FromFile("images/sys/guanbi.png")
+            Dim img As Image = Image.FromFile("images/sys/guanbi.png")
+            If GuanBi.BackgroundImage IsNot Nothing Then GuanBi.BackgroundImage.Dispose()
+            GuanBi.BackgroundImage = img
         Catch ex As Exception
 
         End Try

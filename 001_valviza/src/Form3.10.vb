@@ -56,10 +56,10 @@ Partial Public Class Form3
 
                     ' 999999999 marks that no start position is set. The field is overwritten at
                     ' the first cell, so later cells and later calls reuse this value instead of
-                    ' recentring. With form width 1000, cell 200, gap 20 and 4 columns: (1000 -
-                    ' (220 * 4 - 20)) / 2 = 70. The division yields a Double that is rounded when
-                    ' stored. The result goes negative when the grid is wider than the form.
-                    If Me.JXTxtLeft = 999999999 Then Me.JXTxtLeft = (Me.Width - (((JX_1.Width + Me.JXTxtJianLeft) * Me.LieShu) - Me.JXTxtJianLeft)) / 2 '如果未设置起始位置
+                    ' recentring. With form width 1200, cell 200, number 40, gap 20 and 4 columns:
+                    ' (1200 - (260 * 4 - 20)) / 2 = 90. The division yields a Double that is rounded
+                    ' when stored. The result goes negative when the grid is wider than the form.
+                    If Me.JXTxtLeft = 999999999 Then Me.JXTxtLeft = (Me.Width - (((JX_1.Width + Me.JXTxtJianLeft + JX_id_2.Width) * Me.LieShu) - Me.JXTxtJianLeft)) / 2 '如果未设置起始位置
                     ' The number label sits at the column start and the name directly to its
                     ' right. Each column step is gap + name width + number width.
                     JX_2.Location = New System.Drawing.Point(Me.JXTxtLeft + (n * (Me.JXTxtJianLeft + JX_1.Width + JX_id_2.Width)) + JX_id_2.Width, Me.JXTxtTop + (i * (Me.JXTxtJianTop + JX_1.Height)))
