@@ -40,36 +40,11 @@ Partial Public Class Form3
         Next
     End Sub
 
-    '加密方式确认
+    ' Form1 holds JiaMi and JieMi; Form3's licence lines use the same two through it.
     Public Function JiaMi(ByVal JM As String)
-        Dim By() As Byte
-        Dim JmStr As String = ""
-        Dim a1 As Integer
-        Try
-            By = System.Text.Encoding.UTF8.GetBytes(JM)
-            For a1 = 0 To UBound(By)
-                JmStr = JmStr & By(a1) & "_"
-            Next
-            JmStr = Strings.Left(JmStr, Len(JmStr) - 1)
-        Catch ex As Exception
-
-        End Try
-        Return JmStr
+        Return Form1.JiaMi(JM)
     End Function
     Public Function JieMi(ByVal JM As String)
-        Dim Str() As String
-        Dim by() As Byte
-        Dim JmStr As String = ""
-        Dim a1 As Integer
-        Try
-            Str = Split(JM, "_")
-            ReDim Preserve by(UBound(Str))
-            For a1 = 0 To UBound(Str)
-                by(a1) = CByte(Str(a1))
-            Next
-            JmStr = System.Text.Encoding.UTF8.GetString(by)
-        Catch ex As Exception
-        End Try
-        Return JmStr
+        Return Form1.JieMi(JM)
     End Function
 End Class
