@@ -780,7 +780,6 @@ Public Class Form1
             cn = New OleDb.OleDbConnection
             cn.ConnectionString = DB_CnStr()
             cn.Open()
-            cmd = New OleDbCommand
             ' Restart writes q91 = "-1" and q92 = "0", then clears every q5 = 1 flag in mingdan,
             ' so earlier results no longer count as drawn.
             sqlstr = "update qnbase set [q91]='" & "-1" & "',[q92]='" & "0" & "' where [q0]=1"
@@ -964,7 +963,6 @@ Public Class Form1
             cn = New OleDb.OleDbConnection
             cn.ConnectionString = DB_CnStr()
             cn.Open()
-            cmd = New OleDbCommand
 
             sqlstr = "update qnbase set [q91]='" & "-1" & "',[q92]='" & "0" & "' where [q0]=1"
             cmd = New OleDbCommand(sqlstr, cn)

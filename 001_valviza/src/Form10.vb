@@ -76,7 +76,6 @@ Public Class Form10
     End Sub
 
     Sub ImgChuShiHua()
-        Dim ImgArrS() As String
         Dim ImgArrSstr As String = ""
         Dim ImgArrSstrall As String = ""
 
@@ -84,7 +83,6 @@ Public Class Form10
         Dim IAL As Integer = 1
         Dim iii As Integer = 0
         Dim ImgArr() As String
-        Dim ImgArrI As Integer = 0
         Dim ImgArrSI As Integer = 0
 
         Dim FileName As String
@@ -163,9 +161,7 @@ Public Class Form10
         Dim dbReader As OleDbDataReader = dbCommand.ExecuteReader()
 
         Dim i As Integer
-        Dim ss As String
 
-        ss = ""
         While dbReader.Read()
             ' Inserting at an ever-growing index is the same as appending, so rows keep the Q0
             ' order.
@@ -185,7 +181,6 @@ Public Class Form10
         dbConnection.Open()
 
         Dim i As Integer
-        Dim ss As String
         Dim SQLstr As String
         Dim dbReader As OleDbDataReader
 
@@ -200,7 +195,6 @@ Public Class Form10
         dbCommand.Parameters.AddWithValue("@p1", "%~" & ComboBox1.SelectedValue & "~%")
         dbReader = dbCommand.ExecuteReader()
 
-        ss = ""
         While dbReader.Read()
             ListBox2.Items.Insert(i, dbReader.Item("Q1"))
             i = i + 1
@@ -330,7 +324,6 @@ Public Class Form10
 
     Sub AddListBoxNeiDingAccess(ByVal SVal As String)
         Try
-            Dim sqlstr As String
             Dim dbCommand As OleDbCommand
             Dim dbConnection As New OleDbConnection
             dbConnection.ConnectionString = DB_CnStr()
@@ -455,7 +448,6 @@ Public Class Form10
         dbCommand.Parameters.AddWithValue("@p1", "%~" & ComboBox1.SelectedValue & "~%")
         dbCommand.Parameters.AddWithValue("@p2", Q1Str)
         dbReader = dbCommand.ExecuteReader()
-        Dim ss0 As String = ""
         If dbReader.Read() Then
             If T1a.Checked = True Then
                 ' For example, "~3~~7~" with prize 7 selected becomes "~3~".

@@ -109,7 +109,6 @@ Partial Public Class Form2
             DBconn.Open()
             Dim myCmd As OleDbCommand = New OleDbCommand("select * from jiangxiang where [q0]=" & tjFCONT & " order by Q8 asc,Q0 desc", DBconn)
             Dim DR As OleDbDataReader = myCmd.ExecuteReader()
-            Dim DRstr As String = ""
             If DR.Read() Then
 
                 TJ0.Text = DR("Q0")

@@ -30,8 +30,8 @@ Partial Public Class Form2
 
     Private Sub B21_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B21.Click
         Try
-            FontDialog1.Font = CType(B21.Font, System.Drawing.Font)
-            FontDialog1.Color = CType(B21.ForeColor, System.Drawing.Color)
+            FontDialog1.Font = B21.Font
+            FontDialog1.Color = B21.ForeColor
             ' The dialog's result isn't checked. The dialog was preset from the button, so Cancel
             ' writes the button's current font and colour again.
             FontDialog1.ShowDialog()
@@ -55,7 +55,7 @@ Partial Public Class Form2
             Dim i
             For i = LBound(str) To UBound(str)
                 strstr = Split(str(i), "=")
-                FontTmp = FontTmp & "," & Replace(Replace(CStr(strstr(1)), "True", "1"), "False", "0")
+                FontTmp = FontTmp & "," & Replace(Replace(strstr(1), "True", "1"), "False", "0")
             Next
             '------------------------------------------------
             If FontDialog1.Font.Bold = True Then FontTmp = FontTmp & ",1"
@@ -155,8 +155,8 @@ Partial Public Class Form2
 
     Private Sub B26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B26.Click
         Try
-            FontDialog1.Font = CType(B26.Font, System.Drawing.Font)
-            FontDialog1.Color = CType(B26.ForeColor, System.Drawing.Color)
+            FontDialog1.Font = B26.Font
+            FontDialog1.Color = B26.ForeColor
             FontDialog1.ShowDialog()
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
@@ -173,7 +173,7 @@ Partial Public Class Form2
             Dim i
             For i = LBound(str) To UBound(str)
                 strstr = Split(str(i), "=")
-                FontTmp = FontTmp & "," & Replace(Replace(CStr(strstr(1)), "True", "1"), "False", "0")
+                FontTmp = FontTmp & "," & Replace(Replace(strstr(1), "True", "1"), "False", "0")
             Next
             '------------------------------------------------
             If FontDialog1.Font.Bold = True Then FontTmp = FontTmp & ",1"

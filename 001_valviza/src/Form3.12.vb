@@ -99,11 +99,8 @@ Partial Public Class Form3
     Private Sub PrintDocument1_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Try
 
-            Dim str As String
-            str = PrintStr
             '定义抬头内容的字体和底色及标题颜色  
             '打印抬头内容 
-            Dim myPen As New Pen(Drawing.Color.Blue, 2) '蓝色笔  
             Dim newFont As System.Drawing.Font = New System.Drawing.Font("宋体", 35)
             ' Header is drawn at y=30, status at y=90, and results at y=150.
             e.Graphics.DrawString(L20.Text & vbCrLf, newFont, New Pen(PrintColor, 1).Brush, 30, 30)
@@ -113,7 +110,7 @@ Partial Public Class Form3
 
 
             e.Graphics.DrawString(PrintStr & vbCrLf, PrintFont, New Pen(PrintColor, 1).Brush, 30, 60 + 90)
-            newFont.Dispose() : newFont1.Dispose() : myPen.Dispose()
+            newFont.Dispose() : newFont1.Dispose()
 
         Catch ex As Exception
 

@@ -163,7 +163,7 @@ Partial Public Class Form3
         Dim strmcxs As String
         Dim strmcft As String
         Dim strmctop As String
-        Dim strmcTimeleft As String
+        Dim strmcleft As String
         Dim strztop As String
         Dim strzleft As String
         Dim strztxfont As String
@@ -204,7 +204,7 @@ Partial Public Class Form3
         strmcxs = ""
         strmcft = ""
         strmctop = ""
-        strmcTimeleft = ""
+        strmcleft = ""
 
         strjpxs = ""
         strjp = ""
@@ -234,7 +234,7 @@ Partial Public Class Form3
             strmcxs = strmcxs & dr.Item("Q12") & "_^*"          '名称显示
             strmcft = strmcft & dr.Item("Q13") & "_^*"          '名称字体
             strmctop = strmctop & dr.Item("Q14") & "_^*"        '名称top
-            strmcTimeleft = strmcTimeleft & dr.Item("Q15") & "_^*"   '名称left
+            strmcleft = strmcleft & dr.Item("Q15") & "_^*"   '名称left
             strztop = strztop & dr.Item("Q16") & "_^*"          '姓名top
             strzleft = strzleft & dr.Item("Q17") & "_^*"        '姓名left
             strztxfont = strztxfont & dr.Item("Q21") & "_^*"    '姓名字体
@@ -284,7 +284,7 @@ Partial Public Class Form3
         JiangXiangNameXianShiArr = Split(strmcxs, "_^*")
         JiangXiangNameFontArr = Split(strmcft, "_^*")
         JiangXiangNameTopArr = Split(strmctop, "_^*")
-        JiangXiangNameLeftArr = Split(strmcTimeleft, "_^*")
+        JiangXiangNameLeftArr = Split(strmcleft, "_^*")
         ' The trailing "_^*" makes Split return one empty element at the end. With 3 prizes there
         ' are 4 elements, UBound is 3, and this points at index 2, the last prize. With no rows,
         ' Split returns one empty element, so this is -1.

@@ -57,7 +57,6 @@ Partial Public Class Form3
             Catch exc As Exception
             End Try
 
-            Dim RightStr As String = ""
             ' Walk down from the current level and skip levels whose winner count is zero or less.
             ' Levels are drawn from the highest index towards 0.
             Do

@@ -136,8 +136,8 @@ Partial Public Class Form3
                     JXArr_Label.BackColor = Drawing.Color.Transparent
                     JXArr_Label_XH.BackColor = Drawing.Color.Transparent
 
-                    ' Names and numbers get different drag handlers. Only the number handlers save
-                    ' the block position when released.
+                    ' Names and numbers get different drag handlers. Both save the block position
+                    ' when released; only the name handler also sets JXTxtLeft.
                     AddHandler JXArr_Label.MouseDown, AddressOf JX_MouseDown
                     AddHandler JXArr_Label.MouseMove, AddressOf JX_MouseMove
                     AddHandler JXArr_Label.MouseUp, AddressOf JX_MouseUp

@@ -157,8 +157,6 @@ Partial Public Class Form3
         Dim I As Integer
         ReDim Preserve ZhongArr(MeiPingXianShi - 1)
         ReDim Preserve ZhongIMGArr(MeiPingXianShi - 1)
-        Dim sign As String
-        sign = "^"
         For I = 0 To MeiPingXianShi - 1 Step 1
             '获取最后号码
             ZhongArr(I) = ChouJiangMingDanShengYuArr(UBound(ChouJiangMingDanShengYuArr))

@@ -444,7 +444,6 @@ Partial Public Class Form3
                 ' panel of 1000 with four columns gives 1000 \ 4 - 20 = 230.
                 If LieShuArr(YiChouWanJiangId) * (JiangXiangImgWidthArr(YiChouWanJiangId) + JXTxtJianLeft) > Panel1.Width Then
                     JiangXiangImgWidthArr(YiChouWanJiangId) = CStr((Panel1.Width \ LieShuArr(YiChouWanJiangId)) - 20)
-                    JiangXiangImgWidthArr(YiChouWanJiangId) = JiangXiangImgWidthArr(YiChouWanJiangId).ToString()
                     JiangXiangTxtJianLeftArr(YiChouWanJiangId) = "20"
                     JXTxtJianLeft = 20
                     EditJXAuto("q43", JiangXiangImgWidthArr(YiChouWanJiangId))
@@ -462,7 +461,6 @@ Partial Public Class Form3
                 If (MYCOUNT) * (JiangXiangImgHeightArr(YiChouWanJiangId) + Txtbox1.Height + JXTxtJianTop) > Panel1.Height - 320 - 85 Then
                     JiangXiangImgHeightArr(YiChouWanJiangId) = CStr(((Panel1.Height - 320 - 85) \ MYCOUNT) - Txtbox1.Height - 20)
 
-                    JiangXiangImgHeightArr(YiChouWanJiangId) = JiangXiangImgHeightArr(YiChouWanJiangId).ToString()
                     JiangXiangTxtJianTopArr(YiChouWanJiangId) = "20"
                     JXTxtJianTop = 20
                     JiangXiangTxtTopArr(YiChouWanJiangId) = "320"

@@ -40,20 +40,19 @@ Public Class Form9
     End Sub
 
     Private Sub Form9_KeyUp(sender As Object, e As KeyEventArgs) Handles Me.KeyUp
-        ' 27, 32 and 13 are Keys.Escape, Keys.Space and Keys.Enter. Each closes the window and
-        ' returns focus to Form3.
-        If e.KeyCode = 27 Then
+        ' Escape, Space and Enter each close the window and return focus to Form3.
+        If e.KeyCode = Keys.Escape Then
             Me.Close()
             My.Forms.Form3.Focus()
         End If
 
 
-        If e.KeyCode = 32 Then
+        If e.KeyCode = Keys.Space Then
             Close()
             My.Forms.Form3.Focus()
         End If
 
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             Close()
             My.Forms.Form3.Focus()
         End If
@@ -143,10 +142,10 @@ Public Class Form9
                     Me.Text = Stud("Q20") & ""
 
                     If IsDBNull(Stud("Q42")) Then
-                        Me.Width = ("800")
+                        Me.Width = 800
                     Else
                         If Stud("Q42") = "" Then
-                            Me.Width = ("800")
+                            Me.Width = 800
                         Else
                             Me.Width = Stud("Q42")
                         End If
@@ -154,10 +153,10 @@ Public Class Form9
 
 
                     If IsDBNull(Stud("Q43")) Then
-                        Me.Height = ("600")
+                        Me.Height = 600
                     Else
                         If Stud("Q43") = "" Then
-                            Me.Height = ("600")
+                            Me.Height = 600
                         Else
                             Me.Height = Stud("Q43")
                         End If
@@ -401,20 +400,20 @@ Public Class Form9
             End Try
 
             If IsDBNull(Stud("Q135")) Then
-                PLogo.Width = ("200")
+                PLogo.Width = 200
             Else
                 If Stud("Q135") = "" Then
-                    PLogo.Width = ("200")
+                    PLogo.Width = 200
                 Else
                     PLogo.Width = Stud("Q135")
                 End If
             End If
 
             If IsDBNull(Stud("Q136")) Then
-                PLogo.Height = ("80")
+                PLogo.Height = 80
             Else
                 If Stud("Q136") = "" Then
-                    PLogo.Height = ("80")
+                    PLogo.Height = 80
                 Else
                     PLogo.Height = Stud("Q136")
                 End If
@@ -673,7 +672,7 @@ Public Class Form9
 
     Private Sub PLogo_MouseMove(sender As Object, e As MouseEventArgs) Handles PLogo.MouseMove
         If MovBoll_PLogo = True Then
-            ' e.X is relative to the label, which moves with the drag, so the offset since the
+            ' e.X is relative to the panel, which moves with the drag, so the offset since the
             ' last event is added to Left. Example: Left 100, grabbed at x 10, event at x 15 gives
             ' Left 105.
             CurrX = PLogo.Left - MousX + e.X
