@@ -141,35 +141,34 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    ' Field 0 is the colour, whatever the variable is called. ForeColor is applied
-                    ' before the family is built, so a valid colour with an uninstalled font
-                    ' changes the colour but leaves the old font.
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    ' Field 0 is the colour. ForeColor is applied before the family is built, so a
+                    ' valid colour with an uninstalled font changes the colour but leaves the old font.
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     B21.ForeColor = fColor
 
                     ' Field 1 is the family name. New FontFamily throws ArgumentException when no
                     ' installed font has that name, and the Catch below swallows it.
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
                     ' Fields 6–9 are compared with the number 1, so "1" sets the style bit and "0"
                     ' leaves it clear. Non-numeric text throws InvalidCastException, which the
                     ' Catch swallows.
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     ' Field 3 is cast straight to the enum. For example 3 is GraphicsUnit.Point
                     ' and 2 is Pixel.
@@ -179,7 +178,7 @@ Partial Public Class Form2
                     ' Field 2 is the size, field 4 the charset byte and field 5 the
                     ' gdiVerticalFont flag. A size of zero or less, or a charset outside 0–255,
                     ' throws. The exception is swallowed and B21 keeps its previous font.
-                    B21.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    B21.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -205,32 +204,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     B26.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    B26.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    B26.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -252,32 +251,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     B161.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    B161.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    B161.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -585,32 +584,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T77.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T77.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T77.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -653,32 +652,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T83.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T83.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T83.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -730,32 +729,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T32.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T32.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T32.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
 
@@ -787,32 +786,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T51.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T51.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T51.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -838,32 +837,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T72.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T72.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T72.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -889,32 +888,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T10.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T10.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T10.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -961,32 +960,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T64.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T64.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T64.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -1036,32 +1035,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T103.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T103.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T103.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -1110,32 +1109,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T110.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T110.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T110.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try
@@ -1163,32 +1162,32 @@ Partial Public Class Form2
                     Dim fGraphicsUnit As GraphicsUnit
                     Dim fStyle As FontStyle
 
-                    Dim bStrFamily As String = AA(0)
-                    Dim bStrSize As String = AA(1)
-                    Dim bStrbole As String = AA(2)
+                    Dim bStrForeColor As String = AA(0)
+                    Dim bStrFontName As String = AA(1)
+                    Dim bStrSize As String = AA(2)
                     Dim bstrUnit As String = AA(3)
                     Dim bByteCharSet As String = AA(4)
-                    Dim bStarIsSystem As String = AA(5)
-                    Dim bStrColor1 As String = AA(6)
-                    Dim bStrColor2 As String = AA(7)
-                    Dim bStrColor3 As String = AA(8)
-                    Dim bStrColor4 As String = AA(9)
+                    Dim bStrGdiVertical As String = AA(5)
+                    Dim bStrBold As String = AA(6)
+                    Dim bStrItalic As String = AA(7)
+                    Dim bStrUnderline As String = AA(8)
+                    Dim bStrStrikeout As String = AA(9)
 
-                    fColor = ColorTranslator.FromHtml(bStrFamily)
+                    fColor = ColorTranslator.FromHtml(bStrForeColor)
                     T114.ForeColor = fColor
 
-                    fontName = New FontFamily(bStrSize)
+                    fontName = New FontFamily(bStrFontName)
 
                     fStyle = FontStyle.Regular
-                    If bStrColor1 = 1 Then fStyle = fStyle Or FontStyle.Bold
-                    If bStrColor2 = 1 Then fStyle = fStyle Or FontStyle.Italic
-                    If bStrColor3 = 1 Then fStyle = fStyle Or FontStyle.Underline
-                    If bStrColor4 = 1 Then fStyle = fStyle Or FontStyle.Strikeout
+                    If bStrBold = 1 Then fStyle = fStyle Or FontStyle.Bold
+                    If bStrItalic = 1 Then fStyle = fStyle Or FontStyle.Italic
+                    If bStrUnderline = 1 Then fStyle = fStyle Or FontStyle.Underline
+                    If bStrStrikeout = 1 Then fStyle = fStyle Or FontStyle.Strikeout
 
                     fGraphicsUnit = CType(CInt(bstrUnit), GraphicsUnit)
 
 
-                    T114.Font = New Font(fontName, CSng(bStrbole), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStarIsSystem))
+                    T114.Font = New Font(fontName, CSng(bStrSize), fStyle, fGraphicsUnit, CByte(bByteCharSet), CBool(bStrGdiVertical))
                 End If
             Catch ex2 As Exception
             End Try

@@ -93,21 +93,21 @@ Partial Public Class Form2
     ''' </summary>
     Public Sub SetJX()
         Try
-            Dim tjFCONT As Integer
+            Dim selectedId As Integer
             If IsDBNull(ListBox1.SelectedIndex) Then
-                tjFCONT = 1
+                selectedId = 1
                 JiangXiangListID = 1
             Else
                 ' An index of -1 (nothing selected), or a list not yet filled by ShowJX, makes
                 ' this line throw. The outer Catch then leaves every field as it was.
-                tjFCONT = JiangXiangArr(ListBox1.SelectedIndex)
+                selectedId = JiangXiangArr(ListBox1.SelectedIndex)
                 JiangXiangListID = ListBox1.SelectedIndex
             End If
 
             Dim DBconn As New OleDbConnection()
             DBconn.ConnectionString = DB_CnStr()
             DBconn.Open()
-            Dim myCmd As OleDbCommand = New OleDbCommand("select * from jiangxiang where [q0]=" & tjFCONT & " order by Q8 asc,Q0 desc", DBconn)
+            Dim myCmd As OleDbCommand = New OleDbCommand("select * from jiangxiang where [q0]=" & selectedId & " order by Q8 asc,Q0 desc", DBconn)
             Dim DR As OleDbDataReader = myCmd.ExecuteReader()
             If DR.Read() Then
 

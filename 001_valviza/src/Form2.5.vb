@@ -89,21 +89,21 @@ Partial Public Class Form2
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
             DataRs.Open()
-            Dim logoTmp As String
-            logoTmp = T23.Text
+            Dim numText As String
+            numText = T23.Text
             ' Non-numeric text, or text outside the Integer range, becomes empty. Numeric text
             ' is rounded to a whole number: "007" gives "7" and "3.6" gives "4".
-            If IsDBNull(logoTmp) = True Then
-                logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
-                logoTmp = ""
+            If IsDBNull(numText) = True Then
+                numText = ""
+            ElseIf IsNumeric(numText) = False OrElse Math.Abs(CDbl(numText)) > Integer.MaxValue Then
+                numText = ""
             Else
-                logoTmp = CStr(CInt(logoTmp))
+                numText = CStr(CInt(numText))
             End If
             ' Setting Text here raises TextChanged once more only if the text changed. The nested
             ' pass finds it already normalised, so the row is written twice and the recursion
             ' stops.
-            T23.Text = logoTmp
+            T23.Text = numText
             Dim cmd1 As OleDbCommand = New OleDbCommand()
             Dim update As String
             update = "update qnbase set [q23]='" & T23.Text & "' where [q0]=1"
@@ -118,16 +118,16 @@ Partial Public Class Form2
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
             DataRs.Open()
-            Dim logoTmp As String
-            logoTmp = T24.Text
-            If IsDBNull(logoTmp) = True Then
-                logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
-                logoTmp = ""
+            Dim numText As String
+            numText = T24.Text
+            If IsDBNull(numText) = True Then
+                numText = ""
+            ElseIf IsNumeric(numText) = False OrElse Math.Abs(CDbl(numText)) > Integer.MaxValue Then
+                numText = ""
             Else
-                logoTmp = CStr(CInt(logoTmp))
+                numText = CStr(CInt(numText))
             End If
-            T24.Text = logoTmp
+            T24.Text = numText
             Dim cmd1 As OleDbCommand = New OleDbCommand()
             Dim update As String
             update = "update qnbase set [q24]='" & T24.Text & "' where [q0]=1"
@@ -205,16 +205,16 @@ Partial Public Class Form2
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
             DataRs.Open()
-            Dim logoTmp As String
-            logoTmp = T28.Text
-            If IsDBNull(logoTmp) = True Then
-                logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
-                logoTmp = ""
+            Dim numText As String
+            numText = T28.Text
+            If IsDBNull(numText) = True Then
+                numText = ""
+            ElseIf IsNumeric(numText) = False OrElse Math.Abs(CDbl(numText)) > Integer.MaxValue Then
+                numText = ""
             Else
-                logoTmp = CStr(CInt(logoTmp))
+                numText = CStr(CInt(numText))
             End If
-            T28.Text = logoTmp
+            T28.Text = numText
             Dim cmd1 As OleDbCommand = New OleDbCommand()
             Dim update As String
             update = "update qnbase set [q28]='" & T28.Text & "' where [q0]=1"
@@ -229,16 +229,16 @@ Partial Public Class Form2
             Dim DataRs As New OleDb.OleDbConnection
             DataRs.ConnectionString = DB_CnStr()
             DataRs.Open()
-            Dim logoTmp As String
-            logoTmp = T29.Text
-            If IsDBNull(logoTmp) = True Then
-                logoTmp = ""
-            ElseIf IsNumeric(logoTmp) = False OrElse Math.Abs(CDbl(logoTmp)) > Integer.MaxValue Then
-                logoTmp = ""
+            Dim numText As String
+            numText = T29.Text
+            If IsDBNull(numText) = True Then
+                numText = ""
+            ElseIf IsNumeric(numText) = False OrElse Math.Abs(CDbl(numText)) > Integer.MaxValue Then
+                numText = ""
             Else
-                logoTmp = CStr(CInt(logoTmp))
+                numText = CStr(CInt(numText))
             End If
-            T29.Text = logoTmp
+            T29.Text = numText
             Dim cmd1 As OleDbCommand = New OleDbCommand()
             Dim update As String
             update = "update qnbase set [q29]='" & T29.Text & "' where [q0]=1"

@@ -43,9 +43,9 @@ Partial Public Class Form2
                 ' The file is copied into a new Bitmap sized 2 pixels smaller than the button on
                 ' each side total, then the source is disposed. Image.FromFile keeps the file
                 ' locked until disposal, so the button must not hold the original.
-                Dim fsFrm As Image = Image.FromFile(Application.StartupPath & "/" & picAddr2)
-                bm0 = New Bitmap(fsFrm, Button13.Width - 2, Button13.Height - 2)
-                fsFrm.Dispose()
+                Dim LoadedImage As Image = Image.FromFile(Application.StartupPath & "/" & picAddr2)
+                bm0 = New Bitmap(LoadedImage, Button13.Width - 2, Button13.Height - 2)
+                LoadedImage.Dispose()
                 Button13.Image = bm0
             Catch ex As Exception
 
@@ -62,10 +62,10 @@ Partial Public Class Form2
         ' Changes are written only while isFirstPostBack is True; otherwise edits to this box are
         ' not saved. T136 to T138 and the other option handlers follow the same rule.
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim p As String = T135.Text
             If IsDBNull(p) = True Then
@@ -90,19 +90,19 @@ Partial Public Class Form2
             ' Only the settings row with q0 = 1 is updated. The value is stored as quoted text,
             ' and an empty box stores an empty string.
             CCmd = "update qnbase set [q135]='" & T135.Text & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
     Private Sub T136_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T136.TextChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim p As String = T136.Text
             If IsDBNull(p) = True Then
@@ -119,19 +119,19 @@ Partial Public Class Form2
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q136]='" & T136.Text & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
     Private Sub T137_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T137.TextChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim p As String = T137.Text
             If IsDBNull(p) = True Then
@@ -148,19 +148,19 @@ Partial Public Class Form2
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q137]='" & T137.Text & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
     Private Sub T138_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T138.TextChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim p As String = T138.Text
             If IsDBNull(p) = True Then
@@ -177,11 +177,11 @@ Partial Public Class Form2
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q138]='" & T138.Text & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
     Private Sub T119b_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T119b.Click
@@ -198,98 +198,98 @@ Partial Public Class Form2
     ''' </summary>
     Private Sub T141_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T141.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T141.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q141]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T142_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T142.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T142.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q142]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T143_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T143.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T143.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q143]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T144_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T144.SelectedIndexChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q144]=? where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             ' OleDb matches ? placeholders by position, so the name "@q144" has no effect. Only
             ' the order of added parameters matters.
             myCmd.Parameters.AddWithValue("@q144", T144.Text)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
@@ -301,220 +301,220 @@ Partial Public Class Form2
                 ' both times as 3.
                 T145.Value = 3
             End If
-            Dim pparam As OleDbConnection
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            Dim mycn As OleDbConnection
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q145]='" & T145.Value & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T146_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T146.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T146.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q146]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T147_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T147.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T147.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q147]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T148_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T148.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T148.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q148]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T149_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T149.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T149.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q149]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T150_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T150.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T150.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q150]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T151_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T151.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T151.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q151]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T152_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T152.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T152.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q152]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
     Private Sub T153_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles T153.CheckedChanged
         If isFirstPostBack = True Then
-            Dim pparam As OleDbConnection
+            Dim mycn As OleDbConnection
             Dim strValue As String
             If T153.Checked = True Then
                 strValue = "0"
             Else
                 strValue = "1"
             End If
-            pparam = New OleDbConnection()
-            pparam.ConnectionString = DB_CnStr()
-            pparam.Open()
+            mycn = New OleDbConnection()
+            mycn.ConnectionString = DB_CnStr()
+            mycn.Open()
 
             Dim CCmd As String
             Dim myCmd As OleDbCommand
             myCmd = New OleDbCommand()
             CCmd = "update qnbase set [q153]='" & strValue & "' where [q0]=1"
-            myCmd = New OleDbCommand(CCmd, pparam)
+            myCmd = New OleDbCommand(CCmd, mycn)
             myCmd.ExecuteNonQuery()
 
-            pparam.Close()
-            pparam = Nothing
+            mycn.Close()
+            mycn = Nothing
         End If
     End Sub
 
@@ -821,9 +821,9 @@ Partial Public Class Form2
             Dim bmBMP As Bitmap
             ' The image is copied into a new Bitmap and the file is disposed, so md2.png is not
             ' kept locked while shown.
-            Dim fsFrm As Image = Image.FromFile(Application.StartupPath & "/images/sys/md2.png")
-            bmBMP = New Bitmap(fsFrm)
-            fsFrm.Dispose()
+            Dim LoadedImage As Image = Image.FromFile(Application.StartupPath & "/images/sys/md2.png")
+            bmBMP = New Bitmap(LoadedImage)
+            LoadedImage.Dispose()
             Pb.BackgroundImage = bmBMP
         Catch ex As Exception
 
@@ -833,9 +833,9 @@ Partial Public Class Form2
         Try
             Dim bmBMP As Bitmap
             ' The copy is made for the same reason as on hover, so md1.png stays free.
-            Dim fsFrm As Image = Image.FromFile(Application.StartupPath & "/images/sys/md1.png")
-            bmBMP = New Bitmap(fsFrm)
-            fsFrm.Dispose()
+            Dim LoadedImage As Image = Image.FromFile(Application.StartupPath & "/images/sys/md1.png")
+            bmBMP = New Bitmap(LoadedImage)
+            LoadedImage.Dispose()
             Pb.BackgroundImage = bmBMP
         Catch ex As Exception
 
@@ -847,10 +847,10 @@ Partial Public Class Form2
     End Sub
 
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        Dim pparam As OleDbConnection
-        pparam = New OleDbConnection()
-        pparam.ConnectionString = DB_CnStr()
-        pparam.Open()
+        Dim mycn As OleDbConnection
+        mycn = New OleDbConnection()
+        mycn.ConnectionString = DB_CnStr()
+        mycn.Open()
         Dim myCmd As OleDbCommand
         myCmd = New OleDbCommand()
         Dim CCmd As String
@@ -858,11 +858,11 @@ Partial Public Class Form2
         ' the end of the list. Q9 records the creation time as text in yyyy-MM-dd HH:mm:ss form.
         ' The remaining columns are fixed starting values.
         CCmd = "insert into jiangxiang(Q1,Q8,Q9,Q12,Q14,Q16,Q18,Q19,Q20,Q22,Q23,Q27,Q28,Q35,Q38,Q39,Q40,Q41,Q42,Q43,Q44) values('新号项','" & ListBox1.Items.Count & "','" & Format(Now(), "yyyy-MM-dd HH:mm:ss") & "','0','190','320','1','1','1','20','20','300','r','居中对齐','200','200','350','r','0','220','220')"
-        myCmd = New OleDbCommand(CCmd, pparam)
+        myCmd = New OleDbCommand(CCmd, mycn)
         myCmd.ExecuteNonQuery()
 
-        pparam.Close()
-        pparam = Nothing
+        mycn.Close()
+        mycn = Nothing
         ShowJX()
         ' Selecting the last index assumes ShowJX lists the new row last.
         ListBox1.SelectedIndex = ListBox1.Items.Count - 1
@@ -885,21 +885,21 @@ Partial Public Class Form2
             b = ListBox1.SelectedIndex
             If b >= 0 And b <= ListBox1.Items.Count - 1 Then
 
-                Dim pparam As OleDbConnection
-                pparam = New OleDbConnection()
-                pparam.ConnectionString = DB_CnStr()
-                pparam.Open()
+                Dim mycn As OleDbConnection
+                mycn = New OleDbConnection()
+                mycn.ConnectionString = DB_CnStr()
+                mycn.Open()
                 Dim myCmd As OleDbCommand
                 myCmd = New OleDbCommand()
                 Dim CCmd As String
                 ' The list index is translated to a row id through JiangXiangArr. This only works
                 ' while that array lines up with ListBox1 position by position.
                 CCmd = "delete * from jiangxiang where [q0]=" & CInt(JiangXiangArr(b)) & ""
-                myCmd = New OleDbCommand(CCmd, pparam)
+                myCmd = New OleDbCommand(CCmd, mycn)
                 myCmd.ExecuteNonQuery()
 
-                pparam.Close()
-                pparam = Nothing
+                mycn.Close()
+                mycn = Nothing
 
             End If
         End If
