@@ -80,8 +80,8 @@ Public Class Form10
         Dim ImgArrSstrall As String = ""
 
         Dim Folders(0) As String
-        Dim IAL As Integer = 1
-        Dim iii As Integer = 0
+        Dim FolderCount As Integer = 1
+        Dim FolderIndex As Integer = 0
         Dim ImgArr() As String
         Dim ImgArrSI As Integer = 0
 
@@ -91,13 +91,13 @@ Public Class Form10
         ' on every pass, so subfolders at every depth are visited once.
         Folders(0) = Application.StartupPath & "/shuju/tu/"
         Do
-            For Each FolderName In System.IO.Directory.GetDirectories(Folders(iii))
-                ReDim Preserve Folders(IAL)
-                Folders(IAL) = FolderName
-                IAL = IAL + 1
+            For Each FolderName In System.IO.Directory.GetDirectories(Folders(FolderIndex))
+                ReDim Preserve Folders(FolderCount)
+                Folders(FolderCount) = FolderName
+                FolderCount = FolderCount + 1
             Next FolderName
-            iii = iii + 1
-        Loop Until iii > Folders.GetUpperBound(0)
+            FolderIndex = FolderIndex + 1
+        Loop Until FolderIndex > Folders.GetUpperBound(0)
 
         For Each FolderName In Folders
 

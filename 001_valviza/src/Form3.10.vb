@@ -41,13 +41,13 @@ Partial Public Class Form3
 
                     ' IsDBNull is tested first because comparing a DBNull with a string throws. A
                     ' missing or unknown alignment falls back to left.
-                    If IsDBNull(Me.JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(Me.JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleRight
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleCenter
                     Else
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
@@ -120,21 +120,21 @@ Partial Public Class Form3
                     JX_2.Name = "JX_" & CStr(m) : JX_IMG_2.Name = "JXIMG_" & CStr(m)
                     JX_2.ForeColor = JXTxtColor : JX_2.Font = JXTxtFont
 
-                    Dim TempDer As Integer '随机数
+                    Dim RndInteger As Integer '随机数
                     ' One index serves both arrays, so the caption and the photo belong to the
                     ' same entrant. The name and image lists must stay parallel.
-                    TempDer = Int(Rnd() * UBound(ChouJiangMingDanArr))
-                    JX_2.Text = ChouJiangMingDanArr(TempDer) : JX_2.AutoSize = False
+                    RndInteger = Int(Rnd() * UBound(ChouJiangMingDanArr))
+                    JX_2.Text = ChouJiangMingDanArr(RndInteger) : JX_2.AutoSize = False
                     JX_2.Width = JiangXiangImgWidth : JX_2.Height = JX_1.Height
                     JX_2.ContextMenuStrip = Me.ContextMenuStrip1
 
-                    If IsDBNull(Me.JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(Me.JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleRight
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleCenter
                     Else
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
@@ -147,7 +147,7 @@ Partial Public Class Form3
                         ' lock that Image.FromFile holds, so the entrant's photo file is not kept
                         ' open while it is shown. The stored path is appended to StartupPath
                         ' without a separator, so it must start with one.
-                        newImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(TempDer))
+                        newImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(RndInteger))
                         bmp = New Bitmap(newImage)
                         newImage.Dispose()
                         JX_IMG_2.Image = bmp
@@ -228,13 +228,13 @@ Partial Public Class Form3
                     JX_2.Height = JX_1.Height
                     JX_2.ContextMenuStrip = Me.ContextMenuStrip1
 
-                    If IsDBNull(Me.JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(Me.JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleRight
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleCenter
                     Else
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
@@ -287,19 +287,19 @@ Partial Public Class Form3
                     JX_2.Name = "JX_" & CStr(m) : JX_IMG_2.Name = "JXIMG_" & CStr(m)
                     JX_2.ForeColor = JXTxtColor : JX_2.Font = JXTxtFont
 
-                    Dim TempDer As Integer '随机数
-                    TempDer = Int(Rnd() * UBound(ChouJiangMingDanArr))
-                    JX_2.Text = ChouJiangMingDanArr(TempDer) : JX_2.AutoSize = False
+                    Dim RndInteger As Integer '随机数
+                    RndInteger = Int(Rnd() * UBound(ChouJiangMingDanArr))
+                    JX_2.Text = ChouJiangMingDanArr(RndInteger) : JX_2.AutoSize = False
                     JX_2.Width = JiangXiangImgWidth : JX_2.Height = JX_1.Height
                     JX_2.ContextMenuStrip = Me.ContextMenuStrip1
 
-                    If IsDBNull(Me.JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(Me.JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleRight
-                    ElseIf Me.JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                    ElseIf Me.JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                         JX_2.TextAlign = ContentAlignment.MiddleCenter
                     Else
                         JX_2.TextAlign = ContentAlignment.MiddleLeft
@@ -308,7 +308,7 @@ Partial Public Class Form3
                     JX_IMG_2.Width = JiangXiangImgWidth : JX_IMG_2.Height = JiangXiangImgHeight
                     Try
                         Dim newImage, bmp As Image
-                        newImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(TempDer))
+                        newImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(RndInteger))
                         bmp = New Bitmap(newImage)
                         newImage.Dispose()
                         JX_IMG_2.Image = bmp

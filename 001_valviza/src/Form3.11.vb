@@ -52,14 +52,14 @@ Partial Public Class Form3
                     YuanMian2.ContextMenuStrip = ContextMenuStrip1
                     ' A null alignment, or any text other than the three alignment values, falls
                     ' back to left alignment.
-                    If IsDBNull(JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         YuanMian2.TextAlign = ContentAlignment.MiddleLeft
                     Else
-                        If JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                        If JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleLeft
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleRight
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleCenter
                         Else
                             YuanMian2.TextAlign = ContentAlignment.MiddleLeft
@@ -156,14 +156,14 @@ Partial Public Class Form3
                     YuanMian4_1.Width = JiangXiangImgWidthInt
                     YuanMian4_1.Height = YuanMian4.Height
                     YuanMian4_1.ContextMenuStrip = ContextMenuStrip1
-                    If IsDBNull(JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         YuanMian4_1.TextAlign = ContentAlignment.MiddleLeft
                     Else
-                        If JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                        If JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                             YuanMian4_1.TextAlign = ContentAlignment.MiddleLeft
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                             YuanMian4_1.TextAlign = ContentAlignment.MiddleRight
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                             YuanMian4_1.TextAlign = ContentAlignment.MiddleCenter
                         Else
                             YuanMian4_1.TextAlign = ContentAlignment.MiddleLeft
@@ -269,14 +269,14 @@ Partial Public Class Form3
                     YuanMian2.Width = YuanMian1.Width
                     YuanMian2.Height = YuanMian1.Height
                     YuanMian2.ContextMenuStrip = ContextMenuStrip1
-                    If IsDBNull(JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         YuanMian2.TextAlign = ContentAlignment.MiddleLeft
                     Else
-                        If JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                        If JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleLeft
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleRight
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                             YuanMian2.TextAlign = ContentAlignment.MiddleCenter
                         Else
                             YuanMian2.TextAlign = ContentAlignment.MiddleLeft
@@ -344,14 +344,14 @@ Partial Public Class Form3
                     YuanMian5_1.Width = JiangXiangImgWidthInt
                     YuanMian5_1.Height = YuanMian5.Height
                     YuanMian5_1.ContextMenuStrip = ContextMenuStrip1
-                    If IsDBNull(JiangXiangTxtAgentArr(YiChouWanJiangId)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(YiChouWanJiangId)) Then
                         YuanMian5_1.TextAlign = ContentAlignment.MiddleLeft
                     Else
-                        If JiangXiangTxtAgentArr(YiChouWanJiangId) = "左对齐" Then
+                        If JiangXiangTxtAlignArr(YiChouWanJiangId) = "左对齐" Then
                             YuanMian5_1.TextAlign = ContentAlignment.MiddleLeft
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "右对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "右对齐" Then
                             YuanMian5_1.TextAlign = ContentAlignment.MiddleRight
-                        ElseIf JiangXiangTxtAgentArr(YiChouWanJiangId) = "居中对齐" Then
+                        ElseIf JiangXiangTxtAlignArr(YiChouWanJiangId) = "居中对齐" Then
                             YuanMian5_1.TextAlign = ContentAlignment.MiddleCenter
                         Else
                             YuanMian5_1.TextAlign = ContentAlignment.MiddleLeft

@@ -9,7 +9,7 @@ Partial Public Class Form3
     Dim ChouJiangHuoDongZhuangTai As String
     Dim KaiShiTu, TingZhiTu As String
     Dim ZhuangTaiLeft As String
-    Dim YinCangHaoMaWeiSart, YinCangHaoMaWeiEnd As Integer
+    Dim YinCangHaoMaWeiStart, YinCangHaoMaWeiEnd As Integer
     Dim QiDongShu As Integer
     Dim Q93Bool, Q94Bool As Boolean
     Dim NeiDingBol As Boolean

@@ -1264,12 +1264,12 @@ Partial Public Class Form3
             End If
 
             If IsDBNull(reader("Q6")) Then
-                YinCangHaoMaWeiSart = 0
+                YinCangHaoMaWeiStart = 0
             Else
                 If reader("Q6") = "" Then
-                    YinCangHaoMaWeiSart = 0
+                    YinCangHaoMaWeiStart = 0
                 Else
-                    YinCangHaoMaWeiSart = reader("Q6")
+                    YinCangHaoMaWeiStart = reader("Q6")
                 End If
             End If
 

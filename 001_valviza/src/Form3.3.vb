@@ -170,7 +170,7 @@ Partial Public Class Form3
         Dim strjtop As String
         Dim strjleft As String
         Dim strxhwz As String
-        Dim stragent As String
+        Dim stralign As String
         Dim strzr As String
         Dim strpp As String
         Dim strls As String
@@ -200,7 +200,7 @@ Partial Public Class Form3
         strjtop = ""
         strjleft = ""
         strxhwz = ""
-        stragent = ""
+        stralign = ""
         strmcxs = ""
         strmcft = ""
         strmctop = ""
@@ -257,7 +257,7 @@ Partial Public Class Form3
             strjptop = strjptop & dr.Item("Q27") & "_^*"        '奖品列表名称top
             strjpleft = strjpleft & dr.Item("Q28") & "_^*"      '奖品列表名称left
 
-            stragent = stragent & dr.Item("Q35") & "_^*"
+            stralign = stralign & dr.Item("Q35") & "_^*"
             strimgxs = strimgxs & dr.Item("Q36") & "_^*"        '显示奖品图片
             ' A relative path in Q37 becomes a path under the program folder.
             strimg = strimg & Application.StartupPath & "/" & dr.Item("Q37") & "_^*"    '奖品图片
@@ -296,7 +296,7 @@ Partial Public Class Form3
         JiangXiangTxtJianTopArr = Split(strjtop, "_^*")
         JiangXiangTxtJianLeftArr = Split(strjleft, "_^*")
         JiangXiangXuHaoWidthStrArr = Split(strxhwz, "_^*")
-        JiangXiangTxtAgentArr = Split(stragent, "_^*")
+        JiangXiangTxtAlignArr = Split(stralign, "_^*")
         JiangXiangZhongJiangRenShuArr = Split(strzr, "_^*")
         MeiPingXianShiArr = Split(strpp, "_^*")
         LieShuArr = Split(strls, "_^*")

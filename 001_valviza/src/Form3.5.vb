@@ -40,7 +40,7 @@ Partial Public Class Form3
     Private PrintZhuangTaiStr As String
 
     Private LinShiYiZhongJiangMingDanArr() '临时已中奖名单(拆分奖项，分行处理用)
-    Public Sub test11()
+    Public Sub BaoCunZhongJiang()
         Timer5.Enabled = False
         ' The draw guard stays False until the end of this method. InsertShuJu clears it as well.
         ChouJiangBaoHuBool = False
@@ -149,7 +149,7 @@ Partial Public Class Form3
             If YinCangHaoMaWei Then
                 ' This runs after both database statements, so they always see the unmasked text.
                 ' NameStr was built earlier, so the list text keeps the unmasked form.
-                ZhongArr(cc) = LenC(ZhongArr(cc))
+                ZhongArr(cc) = YinCangHaoMa(ZhongArr(cc))
             End If
             YiZhongJiangMingDanStr = YiZhongJiangMingDanStr & NameStr & Space(4) & vbNewLine
             PrintStr = PrintStr & NameStr & Space(4) & vbNewLine

@@ -5,7 +5,7 @@ Imports Microsoft.VisualBasic
 Partial Public Class Form3
     Inherits System.Windows.Forms.Form
 
-    Private JiangXiangTxtTopArr(), JiangXiangTxtLeftArr(), JiangXiangTxtAgentArr(), JiangXiangImgXianShiNameArr(), JiangXiangImgWidthArr(), JiangXiangImgHeightArr(), JiangXiangImgFangShiArr() As Object
+    Private JiangXiangTxtTopArr(), JiangXiangTxtLeftArr(), JiangXiangTxtAlignArr(), JiangXiangImgXianShiNameArr(), JiangXiangImgWidthArr(), JiangXiangImgHeightArr(), JiangXiangImgFangShiArr() As Object
     Private ChouJiangMingDanArr(), ChouJiangMingDanIMGArr() As Object
     Private LieShu As Integer
     Private JXTxtFont As Drawing.Font
@@ -105,13 +105,13 @@ Partial Public Class Form3
                     ' The DBNull test must come before the string comparisons, because comparing
                     ' DBNull with a string raises an error. A null or unknown alignment falls back
                     ' to left.
-                    If IsDBNull(JiangXiangTxtAgentArr(DangQianJiangXiang)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(DangQianJiangXiang)) Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "左对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "左对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "右对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "右对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleRight
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "居中对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "居中对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleCenter
                     Else
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
@@ -225,13 +225,13 @@ Partial Public Class Form3
 
                     ' In photo mode the name sits under the picture, so the fallback alignment is
                     ' top-centre rather than left.
-                    If IsDBNull(JiangXiangTxtAgentArr(DangQianJiangXiang)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(DangQianJiangXiang)) Then
                         JXLName.TextAlign = ContentAlignment.TopCenter
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "左对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "左对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "右对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "右对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopRight
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "居中对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "居中对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopCenter
                     Else
                         JXLName.TextAlign = ContentAlignment.TopCenter
@@ -241,14 +241,14 @@ Partial Public Class Form3
                     JXIMG.Height = JXImgHeight
 
                     Try
-                        Dim ImageFileStream As Image
+                        Dim LoadedImage As Image
                         Dim IMGFLS As Image
                         ' The image is copied into a new Bitmap and the file-backed one is
                         ' disposed. This releases the lock Image.FromFile holds on the file, so
                         ' photos can be replaced while the draw runs.
-                        ImageFileStream = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(NumL))
-                        IMGFLS = New Bitmap(ImageFileStream)
-                        ImageFileStream.Dispose()
+                        LoadedImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(NumL))
+                        IMGFLS = New Bitmap(LoadedImage)
+                        LoadedImage.Dispose()
                         JXIMG.Image = IMGFLS
 
                     Catch ex As Exception
@@ -367,13 +367,13 @@ Partial Public Class Form3
                     JXArr_Label.ContextMenuStrip = ContextMenuStrip1
 
 
-                    If IsDBNull(JiangXiangTxtAgentArr(DangQianJiangXiang)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(DangQianJiangXiang)) Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "左对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "左对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "右对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "右对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleRight
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "居中对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "居中对齐" Then
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleCenter
                     Else
                         JXArr_Label.TextAlign = Drawing.ContentAlignment.MiddleLeft
@@ -458,13 +458,13 @@ Partial Public Class Form3
                     JXLName.Height = JXL_Top.Height
                     JXLName.ContextMenuStrip = ContextMenuStrip1
 
-                    If IsDBNull(JiangXiangTxtAgentArr(DangQianJiangXiang)) Then
+                    If IsDBNull(JiangXiangTxtAlignArr(DangQianJiangXiang)) Then
                         JXLName.TextAlign = ContentAlignment.TopCenter
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "左对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "左对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopLeft
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "右对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "右对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopRight
-                    ElseIf JiangXiangTxtAgentArr(DangQianJiangXiang) = "居中对齐" Then
+                    ElseIf JiangXiangTxtAlignArr(DangQianJiangXiang) = "居中对齐" Then
                         JXLName.TextAlign = ContentAlignment.TopCenter
                     Else
                         JXLName.TextAlign = ContentAlignment.TopCenter
@@ -475,11 +475,11 @@ Partial Public Class Form3
 
 
                     Try
-                        Dim ImageFileStream As Image
+                        Dim LoadedImage As Image
                         Dim IMGFLS As Image
-                        ImageFileStream = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(NumL))
-                        IMGFLS = New Bitmap(ImageFileStream)
-                        ImageFileStream.Dispose()
+                        LoadedImage = Image.FromFile(Application.StartupPath & ChouJiangMingDanIMGArr(NumL))
+                        IMGFLS = New Bitmap(LoadedImage)
+                        LoadedImage.Dispose()
                         JXIMG.Image = IMGFLS
 
                     Catch ex As Exception

@@ -21,7 +21,7 @@ Partial Public Class Form3
                                 ctl.Text = ZhongArr(CInt(a(1)))
                             End If
                             If YinCangHaoMaWei = True Then
-                                ctl.Text = LenC(ctl.Text)
+                                ctl.Text = YinCangHaoMa(ctl.Text)
                             End If
                         End If
                     End If
@@ -76,7 +76,7 @@ Partial Public Class Form3
         End Try
     End Sub
 
-    Private Function LenC(ByVal ps As String)
+    Private Function YinCangHaoMa(ByVal ps As String)
         Dim str As String = ""
         Dim sub1 As Integer, cout As Integer
         For i = 1 To Len(ps)
@@ -90,7 +90,7 @@ Partial Public Class Form3
             Else
                 cout += 1
             End If
-            If cout >= YinCangHaoMaWeiSart And cout <= YinCangHaoMaWeiEnd Then
+            If cout >= YinCangHaoMaWeiStart And cout <= YinCangHaoMaWeiEnd Then
                 str = str & "*"
             Else
                 str = str & Mid(ps, i, 1)

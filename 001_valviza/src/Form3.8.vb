@@ -37,7 +37,7 @@ Partial Public Class Form3
     End Sub
     Private Sub Timer5_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer5.Tick
         ChouJiangBaoHuBool = False
-        test11()
+        BaoCunZhongJiang()
         ' The timer is stopped before printing, so a slow print can't start another tick.
         Timer5.Enabled = False
         Try

@@ -394,16 +394,16 @@ Partial Public Class Form3
 
 
             '是否要自动设置的行数加文字以上行的高度小于面板的高度若超过，则自动设置行距
-            Dim Txtbox1 As New Label
+            Dim LinShiLabel As New Label
             ' A hidden auto-sized label holds the longest prize text plus two spaces. Its Width
             ' and Height stand for one text cell.
-            Txtbox1.Name = "LinShiTextBox_1"
-            Txtbox1.Font = JXTxtFont
-            Txtbox1.Text = MaxLenJiangStr + Space(2)
+            LinShiLabel.Name = "LinShiTextBox_1"
+            LinShiLabel.Font = JXTxtFont
+            LinShiLabel.Text = MaxLenJiangStr + Space(2)
 
-            Txtbox1.AutoSize = True
-            Txtbox1.Visible = False
-            Panel1.Controls.Add(Txtbox1)
+            LinShiLabel.AutoSize = True
+            LinShiLabel.Visible = False
+            Panel1.Controls.Add(LinShiLabel)
             ' An unset gap (DBNull or "") falls back to 20, and an unset image width falls back to
             ' 220.
             If IsDBNull(JiangXiangTxtJianLeftArr(YiChouWanJiangId)) Then
@@ -431,8 +431,8 @@ Partial Public Class Form3
                 ' If the row overflows the panel, the column count shrinks with a gap of 20. A
                 ' panel of 1000 and a cell of 300 give 1000 \ 320 = 3. A cell wider than the panel
                 ' still gets one column.
-                If LieShuArr(YiChouWanJiangId) * (Txtbox1.Width + JXTxtJianLeft) > Panel1.Width Then
-                    LieShuArr(YiChouWanJiangId) = (Math.Max(Panel1.Width \ (Txtbox1.Width + 20), 1)).ToString()
+                If LieShuArr(YiChouWanJiangId) * (LinShiLabel.Width + JXTxtJianLeft) > Panel1.Width Then
+                    LieShuArr(YiChouWanJiangId) = (Math.Max(Panel1.Width \ (LinShiLabel.Width + 20), 1)).ToString()
                     LieShu = LieShuArr(YiChouWanJiangId)
                     JiangXiangTxtJianLeftArr(YiChouWanJiangId) = "20"
                     JXTxtJianLeft = 20
@@ -458,8 +458,8 @@ Partial Public Class Form3
                 End If
                 ' Rows must fit below top 320 with 85 left at the bottom. A height of 900 leaves
                 ' 495, and 3 rows with 40-pixel captions give 495 \ 3 - 40 - 20 = 105.
-                If (MYCOUNT) * (JiangXiangImgHeightArr(YiChouWanJiangId) + Txtbox1.Height + JXTxtJianTop) > Panel1.Height - 320 - 85 Then
-                    JiangXiangImgHeightArr(YiChouWanJiangId) = CStr(((Panel1.Height - 320 - 85) \ MYCOUNT) - Txtbox1.Height - 20)
+                If (MYCOUNT) * (JiangXiangImgHeightArr(YiChouWanJiangId) + LinShiLabel.Height + JXTxtJianTop) > Panel1.Height - 320 - 85 Then
+                    JiangXiangImgHeightArr(YiChouWanJiangId) = CStr(((Panel1.Height - 320 - 85) \ MYCOUNT) - LinShiLabel.Height - 20)
 
                     JiangXiangTxtJianTopArr(YiChouWanJiangId) = "20"
                     JXTxtJianTop = 20

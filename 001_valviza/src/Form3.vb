@@ -106,7 +106,7 @@ Partial Public Class Form3
                                 ' throws into the Catch, so the new colour stays with the old
                                 ' font.
                                 Me.LJXName.ForeColor = ColorTranslator.FromHtml(A1)
-                                Dim ArialFontFamily As New FontFamily(A2)
+                                Dim family As New FontFamily(A2)
                                 Dim fontStyle As FontStyle
                                 fontStyle = FontStyle.Regular
                                 If A7 = 1 Then
@@ -125,7 +125,7 @@ Partial Public Class Form3
                                 ' The stored number is cast to the GraphicsUnit enum, so 3 means
                                 ' Point.
                                 gx = A4
-                                Me.LJXName.Font = New System.Drawing.Font(ArialFontFamily, CType(A3, Single), fontStyle, gx, CType(A5, Byte), A6)
+                                Me.LJXName.Font = New System.Drawing.Font(family, CType(A3, Single), fontStyle, gx, CType(A5, Byte), A6)
                             End If
 
                         Catch ex As Exception
@@ -178,7 +178,7 @@ Partial Public Class Form3
                                 Dim A9 As String = ArrXX(8)
                                 Dim A10 As String = ArrXX(9)
                                 Me.LJPName.ForeColor = ColorTranslator.FromHtml(A1)
-                                Dim ArialFontFamily As New FontFamily(A2)
+                                Dim family As New FontFamily(A2)
                                 Dim fontStyle As FontStyle
                                 fontStyle = FontStyle.Regular
                                 If A7 = 1 Then
@@ -195,7 +195,7 @@ Partial Public Class Form3
                                 End If
                                 Dim gx As GraphicsUnit
                                 gx = A4
-                                Me.LJPName.Font = New System.Drawing.Font(ArialFontFamily, CType(A3, Single), fontStyle, gx, CType(A5, Byte), A6)
+                                Me.LJPName.Font = New System.Drawing.Font(family, CType(A3, Single), fontStyle, gx, CType(A5, Byte), A6)
                             End If
 
 
@@ -365,16 +365,16 @@ Partial Public Class Form3
         ' The panel is cleared first, so pressing F6 again does not stack duplicates.
         QingKongMianBan(Panel15)
         While DB_read.Read
-            Dim label As New CheckBox
-            label.Name = "JXq_" & DB_read.Item("Q0")
-            label.Text = DB_read.Item("Q4")
+            Dim chk As New CheckBox
+            chk.Name = "JXq_" & DB_read.Item("Q0")
+            chk.Text = DB_read.Item("Q4")
             ' Rows are stacked with a 3-pixel gap. For example, a height of 24 gives tops 0, 27,
             ' 54.
-            label.Top = num * (label.Height + 3)
-            label.Checked = False
+            chk.Top = num * (chk.Height + 3)
+            chk.Checked = False
             num += 1
-            AddHandler label.CheckedChanged, AddressOf JXq_CheckedChanged
-            Panel15.Controls.Add(label)
+            AddHandler chk.CheckedChanged, AddressOf JXq_CheckedChanged
+            Panel15.Controls.Add(chk)
         End While
         DB_read.Close()
         DB_con.Close()
