@@ -134,12 +134,13 @@ Partial Public Class Form3
         Dim dt As New DataTable
         dt = ds.Tables(0)
         DR = dt.NewRow
-        ' ComboBox2 binds to a copy of the table, so each picker keeps its own position.
+        ' Both pickers bind to the same DataTable on one form, so they share a position. Selecting
+        ' a prize in one moves the other as well.
         ComboBox1.DataSource = dt
         ComboBox1.DisplayMember = "Q1"
         ComboBox1.ValueMember = "Q0"
 
-        ComboBox2.DataSource = dt.Copy()
+        ComboBox2.DataSource = dt
         ComboBox2.DisplayMember = "Q1"
         ComboBox2.ValueMember = "Q0"
         cn.Close()

@@ -114,6 +114,24 @@ Public Class Form3DrawTests
     End Sub
 
     <Fact>
+    Public Sub F6GivesUpATickedWinnerAndCopiesTheDrawnPrizeForTheReDraw()
+        OnUi(Sub()
+                 Arrange(2, 0, "张三", "李四", "王五", "赵六", "孙七")
+                 Exec("update jiangxiang set q25=case q0 when 1 then '电视' else '水杯' end")
+                 Dim f As valviza.Form3 = Shown()
+                 StartStop(f)
+                 CallPrivate(f, "OnKeyUp", New KeyEventArgs(Keys.F6))
+                 Dim chk As CheckBox = f.Panel15.Controls.OfType(Of CheckBox).First()
+                 chk.Checked = True
+                 f.T146.Checked = True
+                 f.Button6.PerformClick()
+                 Assert.Equal("1", Scalar("select q12 from shuju where q0=?", chk.Name.Substring(4)))
+                 Assert.Equal("1 2 水杯", Scalar("select q18||' '||q19||' '||q25 from jiangxiang where q1='补摇 二等奖'"))
+                 CloseAll()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TooFewNamesForThePrizeGivesTheMessageAndCloses()
         OnUi(Sub()
                  Arrange(2, 0, "张三", "李四", "王五", "赵六", "孙七")
